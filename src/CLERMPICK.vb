@@ -85,7 +85,7 @@ Partial Public Class CLERMPICK
                                  " t.tp_magaz AS xx_magaz, t.tp_tiporkp AS xx_tiporkp, t.tp_note AS xx_note, COALESCE(d.dd_cap, a.an_cap) AS xx_cap1," &
                                  " COALESCE(d.dd_citta, a.an_citta) AS xx_citta1, d.dd_coddest AS xx_coddest, d.dd_nomdest AS xx_nomdest" &
                                  " FROM TESTPIC t" & JoinAnagrafiche() &
-                                 " WHERE t.codditt = @p0 AND t.tp_stato = 'P' AND t.tp_inuso <> 'S' AND (@p1 = 1 OR t.tp_opnomest = @p2)" &
+                                 " WHERE t.codditt = @p0 AND t.tp_stato = 'P' AND (@p1 = 1 OR t.tp_opnomest = @p2)" &
                                  " AND t.tp_rigapick = (SELECT MIN(x.tp_rigapick) FROM TESTPIC x WHERE x.codditt = t.codditt AND x.tp_idpick = t.tp_idpick)" &
                                  " ORDER BY t.tp_idpick", strDittaCorrente, If(bTuttiOperatori, 1, 0), oApp.Operatore)
             Return True
@@ -103,7 +103,7 @@ Partial Public Class CLERMPICK
     Public Overridable Function CreaUdC(ByVal lIdPick As Integer, ByVal bImpacchettaDopo As Boolean) As Boolean
         Try
             'il picking viene preso in carico dall'operatore: non e' piu' libero
-            If oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = 'P', tp_inuso = 'S', tp_opnomest = @p2" &
+            If oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = 'P', tp_opnomest = @p2" &
                               " WHERE codditt = @p0 AND tp_idpick = @p1 AND tp_stato = ''", strDittaCorrente, lIdPick, oApp.Operatore) = 0 Then
                 ThrowRemoteEvent(New NTSEventArgs("E", "La nota di prelievo è stata presa in carico da un altro operatore"))
                 Return False
@@ -165,7 +165,6 @@ Partial Public Class CLERMPICK
             End If
             lIdPickCorr = lIdPick
             lMaga = CInt(dttTest.Rows(0)!tp_magaz)
-            oApp.EseguiSQL("UPDATE TESTPIC SET tp_inuso = 'S', tp_opnomest = @p2 WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPick, oApp.Operatore)
             'righe del pacco in uso e righe non ancora assegnate a un pacco
             Dim dttMov As DataTable = oApp.ApriQuery("SELECT m.*, a.ar_descr AS xx_descr, a.ar_codnomc AS xx_codnomc FROM MOVPIC m" &
                                                      " LEFT JOIN ARTICO a ON a.codditt = m.codditt AND a.ar_codart = m.mp_codart" &
@@ -222,16 +221,22 @@ Partial Public Class CLERMPICK
     ''' Location proposed for a picking row: among the locations of warehouse lMaga with stock of the row's article
     ''' (and lot, size, job order where the row has them), the one with most stock, or, with bUltimoCarico, the one
     ''' loaded first; with bProponiUbicStock a location holding the article is proposed even where its stock is not
-    ''' positive. Blank when there is none.
+    ''' positive; with bConsideraMovInCorso the stock is net of what other open pickings have checked there. Blank when
+    ''' there is none.
     ''' </summary>
     Protected Function UbicazioneProposta(ByVal lMagaz As Integer, ByVal dtrMov As DataRow) As String
+        'movimenti in corso: quantita' gia' riscontrate sulla stessa ubicazione da altri picking presi e non completati
+        Dim strQta As String = "(eu_quant - CASE WHEN @p7 = 1 THEN (SELECT COALESCE(SUM(m.mp_quantriscr), 0) FROM MOVPIC m WHERE m.codditt = ESISTUBI.codditt" &
+                               " AND m.mp_codart = eu_codart AND m.mp_ubicaz = eu_ubicaz AND m.mp_idpick <> @p8 AND m.mp_idpick IN" &
+                               " (SELECT t.tp_idpick FROM TESTPIC t WHERE t.codditt = m.codditt AND t.tp_stato = 'P')) ELSE 0 END)"
         Dim dtt As DataTable = oApp.ApriQuery("SELECT eu_ubicaz FROM ESISTUBI WHERE codditt = @p0 AND eu_magaz = @p1 AND eu_codart = @p2" &
                                               " AND eu_ubicaz <> '' AND (@p3 = 0 OR eu_lotto = @p3) AND (@p4 = '' OR eu_tctaglia = @p4)" &
-                                              " AND (@p5 = 0 OR eu_commeca = @p5) AND (eu_quant > 0 OR @p6 = 1)" &
-                                              " ORDER BY CASE WHEN eu_quant > 0 THEN 0 ELSE 1 END, " &
-                                              If(bUltimoCarico, "eu_dtultcar, eu_ubicaz", "eu_quant DESC, eu_ubicaz"),
+                                              " AND (@p5 = 0 OR eu_commeca = @p5) AND (" & strQta & " > 0 OR @p6 = 1)" &
+                                              " ORDER BY CASE WHEN " & strQta & " > 0 THEN 0 ELSE 1 END, " &
+                                              If(bUltimoCarico, "eu_dtultcar, eu_ubicaz", strQta & " DESC, eu_ubicaz"),
                                               strDittaCorrente, lMagaz, dtrMov!mp_codart.ToString, Val(dtrMov!mp_lotto.ToString),
-                                              dtrMov!mp_tctaglia.ToString.Trim, Val(dtrMov!mp_commeca.ToString), If(bProponiUbicStock, 1, 0))
+                                              dtrMov!mp_tctaglia.ToString.Trim, Val(dtrMov!mp_commeca.ToString), If(bProponiUbicStock, 1, 0),
+                                              If(bConsideraMovInCorso, 1, 0), dtrMov!mp_idpick)
         If dtt.Rows.Count = 0 Then Return ""
         Return dtt.Rows(0)!eu_ubicaz.ToString
     End Function

@@ -277,7 +277,7 @@ Partial Public Class FRMRMPICK
             ' IIf returns Object, hence ToString. The "-1"/"0" values match the CBool reads at
             ' activation.
             oMenu.SaveSettingBus("BSRMPICK", "RECENT", ".", "AutoDimCol", IIf(ckBestFit.Checked, "-1", "0").ToString, " ", "NS.", "...", "...")
-            oMenu.SaveSettingBus("BSRMPICK", "RECENT", ".", "SoloPacco", IIf(ckTuttiPacchi.Checked, "-1", "0").ToString, " ", "NS.", "...", "...")
+            oMenu.SaveSettingBus("BSRMPICK", "RECENT", ".", "SoloPacco", IIf(ckTuttiPacchi.Checked, "0", "-1").ToString, " ", "NS.", "...", "...")
             oMenu.SaveSettingBus("BSRMPICK", "RECENT", ".", "PackSuccessivo", IIf(ckImpacchetta.Checked, "-1", "0").ToString, " ", "NS.", "...", "...")
         Catch ex As Exception
             Dim strErr As String = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

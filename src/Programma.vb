@@ -5,12 +5,17 @@
 Public Module Programma
     Public Function Main() As Integer
         Application.EnableVisualStyles()
-        Dim oApp As New CLE__APP
-        Dim oMenu As New CLE__MENU(oApp)
-        Dim oCallParams As New CLE__CLDP
-        Dim frm As New FRMRMPICK
-        If Not frm.Init(oMenu, oCallParams) Then Return 1
+        Dim frm As FRMRMPICK = Avvia(New CLE__APP)
+        If frm Is Nothing Then Return 1
         Application.Run(frm)
         Return 0
+    End Function
+
+    ''' <summary>Creates the menu and the picking form on oApp and initialises the form; Nothing when Init fails.</summary>
+    Public Function Avvia(ByVal oApp As CLE__APP) As FRMRMPICK
+        Dim oMenu As New CLE__MENU(oApp)
+        Dim frm As New FRMRMPICK
+        If Not frm.Init(oMenu, New CLE__CLDP) Then Return Nothing
+        Return frm
     End Function
 End Module

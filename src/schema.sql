@@ -34,11 +34,11 @@ CREATE TABLE TABVETT (codditt TEXT, tb_codvett INTEGER, tb_desvett TEXT);
 CREATE TABLE DESTDIV (codditt TEXT, dd_conto INTEGER, dd_coddest INTEGER, dd_nomdest TEXT, dd_cap TEXT, dd_citta TEXT);
 
 -- pickings: one TESTPIC row per pick note of a picking; tp_stato '' = free, 'P' = taken, 'C' = completed;
--- tp_inuso = 'S' while an operator has it open; tp_opnomest = the operator who took it
+-- tp_opnomest = the operator who took it
 CREATE TABLE TESTPIC (codditt TEXT, tp_idpick INTEGER, tp_rigapick INTEGER, tp_conto INTEGER, tp_codvett INTEGER DEFAULT 0, tp_coddest INTEGER DEFAULT 0,
   tp_magaz INTEGER, tp_tiporkp TEXT, tp_note TEXT DEFAULT '', tp_mxnumdoc INTEGER DEFAULT 0, tp_mxserie TEXT DEFAULT ' ', tp_datdoc TEXT,
   tp_flchiusa TEXT DEFAULT 'N', tp_totcoll REAL DEFAULT 0, tp_peso REAL DEFAULT 0, tp_pesonetto REAL DEFAULT 0, tp_aspetto TEXT DEFAULT '',
-  tp_opnomest TEXT DEFAULT '', tp_stato TEXT DEFAULT '', tp_inuso TEXT DEFAULT 'N');
+  tp_opnomest TEXT DEFAULT '', tp_stato TEXT DEFAULT '');
 -- picking rows; mp_pacco = code of the package the row sits in ('' = none yet)
 CREATE TABLE MOVPIC (codditt TEXT, mp_idpick INTEGER, mp_rigapick INTEGER, mp_riga INTEGER, mp_codart TEXT, mp_fase INTEGER DEFAULT 0,
   mp_commeca INTEGER DEFAULT 0, mp_lotto INTEGER DEFAULT 0, mp_codalflot TEXT DEFAULT '', mp_matric TEXT DEFAULT '', mp_tctaglia TEXT DEFAULT '',

@@ -14,6 +14,7 @@ INSERT INTO TABTAGL (codditt, tb_codtagl, tb_destagl, tb_dest01, tb_dest02, tb_d
 INSERT INTO ANALOTTI VALUES ('PROVA', 'A002', 1, 'L2026A'), ('PROVA', 'A002', 2, 'L2026B');
 INSERT INTO BARCODE VALUES ('PROVA', '8001234567895', 'A001', 'PZ', 0, '', 1), ('PROVA', '8001234567901', 'A004', 'PZ', 0, 'M', 1),
   ('PROVA', '8001234567918', 'A002', 'PZ', 0, '', 1), ('PROVA', '8001234567925', 'A005', 'PZ', 20, '', 1);
+INSERT INTO BARCODE VALUES ('PROVA', '8001234567932', 'A004', 'PZ', 0, 'L', 1);
 INSERT INTO COMMESS VALUES ('PROVA', 10, 'Commessa cantiere Rossi'), ('PROVA', 11, 'Commessa officina Bianchi');
 INSERT INTO ESISTUBI VALUES
   ('PROVA', 'A001', 1, 'A-01-01', 0, 0, '', 120, '2026-11-02'), ('PROVA', 'A001', 1, 'A-01-02', 0, 0, '', 30, '2026-12-01'),
