@@ -140,7 +140,8 @@ Partial Public Class CLERMPICK
     Public Overridable Function CreaNuovoPacco(ByRef strNewUdC As String) As Boolean
         Try
             'i codici dei pacchi sono unici per ditta, cosi' un pacco individua il suo picking
-            Dim dttMax As DataTable = oApp.ApriQuery("SELECT COALESCE(MAX(CAST(pp_codpacco AS INTEGER)), 99) + 1 AS xx_cod FROM PACPICK WHERE codditt = @p0", strDittaCorrente)
+            Dim dttMax As DataTable = oApp.ApriQuery("SELECT COALESCE(MAX(CAST(pp_codpacco AS INTEGER)), 99) + 1 AS xx_cod FROM PACPICK" &
+                                                     " WHERE codditt = @p0 AND CAST(pp_codpacco AS INTEGER) > 0", strDittaCorrente)
             strNewUdC = dttMax.Rows(0)!xx_cod.ToString
             oApp.EseguiSQL("INSERT INTO PACPICK (codditt, pp_idpick, pp_codpacco) VALUES (@p0, @p1, @p2)", strDittaCorrente, lIdPickCorr, strNewUdC)
             Return True

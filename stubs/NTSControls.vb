@@ -342,6 +342,13 @@ Public Class NTSComboBox
         Return -1
     End Function
 
+    ''' <summary>Mono drops the selection when rows are added to the bound list; keep it, as WinForms on .NET does.</summary>
+    Protected Overrides Sub SetItemsCore(ByVal value As System.Collections.IList)
+        Dim valore As Object = If(SelectedIndex >= 0 AndAlso Bound, MyBase.SelectedValue, Nothing)
+        MyBase.SetItemsCore(value)
+        If valore IsNot Nothing AndAlso SelectedIndex < 0 Then SelectedIndex = IndexOfValue(valore)
+    End Sub
+
     Private Sub CheckValue()
         If Not Bound OrElse SelectedIndex < 0 Then Return
         Dim value As Object = SelectedValue
