@@ -110,8 +110,8 @@ Partial Public Class CLERMPICK
             End If
             lIdPickCorr = lIdPick
             If bImpacchettaDopo Then
-                'pacco fittizio del picking: codice negativo
-                oApp.EseguiSQL("INSERT INTO PACPICK (codditt, pp_idpick, pp_codpacco) VALUES (@p0, @p1, '-1')", strDittaCorrente, lIdPick)
+                'pacco fittizio del picking: codice negativo, l'id del picking cambiato di segno
+                oApp.EseguiSQL("INSERT INTO PACPICK (codditt, pp_idpick, pp_codpacco) VALUES (@p0, @p1, @p2)", strDittaCorrente, lIdPick, CStr(-lIdPick))
                 Return True
             End If
             Return CreaNuovoPacco("")

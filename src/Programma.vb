@@ -13,6 +13,8 @@ Public Module Programma
 
     ''' <summary>Creates the menu and the picking form on oApp and initialises the form; Nothing when Init fails.</summary>
     Public Function Avvia(ByVal oApp As CLE__APP) As FRMRMPICK
+        'the ERP runs in Italian: quantities are typed and shown with the decimal comma
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
         Dim oMenu As New CLE__MENU(oApp)
         Dim frm As New FRMRMPICK
         If Not frm.Init(oMenu, New CLE__CLDP) Then Return Nothing

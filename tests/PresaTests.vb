@@ -105,9 +105,9 @@ Public Class PresaTests
         Dim frm As FRMRMPICK = Avvia(NuovoDb())
         Try
             PrendiPicking(frm, 2, True)
-            Assert.Equal({"-1", "100"}, Query(frm, "SELECT pp_codpacco FROM PACPICK WHERE pp_idpick = 2 ORDER BY pp_codpacco").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+            Assert.Equal({"-2", "100"}, Query(frm, "SELECT pp_codpacco FROM PACPICK WHERE pp_idpick = 2 ORDER BY pp_codpacco").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
             Assert.False(frm.cbPaccoInUso.Enabled)
-            Assert.Equal("-1", CStr(frm.cbPaccoInUso.SelectedValue))
+            Assert.Equal("-2", CStr(frm.cbPaccoInUso.SelectedValue))
             Assert.True(frm.pnPick.Visible)
         Finally
             frm.Dispose()
