@@ -12,7 +12,7 @@ Partial Public Class CLERMPICK
     Public Overridable Function Cancella() As Boolean
         Try
             oApp.EseguiSQL("DELETE FROM PACPICK WHERE codditt = @p0 AND pp_idpick = @p1", strDittaCorrente, lIdPickCorr)
-            oApp.EseguiSQL("UPDATE MOVPIC SET mp_quantriscr = 0, mp_colliriscr = 0, mp_pacco = '' WHERE codditt = @p0 AND mp_idpick = @p1",
+            oApp.EseguiSQL("UPDATE MOVPIC SET mp_quantriscr = 0, mp_pacco = '' WHERE codditt = @p0 AND mp_idpick = @p1",
                            strDittaCorrente, lIdPickCorr)
             oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = '', tp_opnomest = '' WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPickCorr)
             Return True
@@ -134,7 +134,7 @@ Partial Public Class CLERMPICK
                 Next
             End If
             'le note da aggiornare al completamento prendono le quantita' riscontrate
-            oApp.EseguiSQL("UPDATE MOVPIC SET mp_quant = mp_quantriscr, mp_colli = mp_colliriscr WHERE codditt = @p0 AND mp_idpick = @p1" &
+            oApp.EseguiSQL("UPDATE MOVPIC SET mp_quant = mp_quantriscr WHERE codditt = @p0 AND mp_idpick = @p1" &
                            " AND mp_rigapick IN (SELECT tp_rigapick FROM TESTPIC WHERE codditt = @p0 AND tp_idpick = @p1 AND tp_flchiusa = 'S')",
                            strDittaCorrente, lIdPickCorr)
             oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = 'C' WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPickCorr)
