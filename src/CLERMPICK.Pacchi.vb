@@ -2,8 +2,9 @@
 Partial Public Class CLERMPICK
 
     ''' <summary>
-    ''' Rows of package strPacco, with the columns of package grid lNum (xx_p1*/xx_p2*), their colour (V complete,
-    ''' G not checked, N partly checked) and the row key mp_idpick, mp_rigapick, mp_riga.
+    ''' Rows of package strPacco (package codes are unique per company), with the columns of package grid lNum
+    ''' (xx_p1*/xx_p2*), their colour (V complete, G not checked, N partly checked) and the row key mp_idpick,
+    ''' mp_rigapick, mp_riga.
     ''' </summary>
     Public Overridable Function CaricaPacco(ByVal lNum As Integer, ByVal strPacco As String, ByRef dttPacco As DataTable) As Boolean
         Try
@@ -15,7 +16,7 @@ Partial Public Class CLERMPICK
                 " CASE WHEN m.mp_quant <= m.mp_quantriscr THEN 'V' WHEN m.mp_quantriscr = 0 THEN 'G' ELSE 'N' END AS " & p & "colore," &
                 " m.mp_idpick, m.mp_rigapick, m.mp_riga FROM MOVPIC m" &
                 " LEFT JOIN ARTICO a ON a.codditt = m.codditt AND a.ar_codart = m.mp_codart" &
-                " WHERE m.codditt = @p0 AND m.mp_pacco = @p1 ORDER BY m.mp_idpick, m.mp_rigapick, m.mp_riga", strDittaCorrente, strPacco)
+                " WHERE m.codditt = @p0 AND m.mp_pacco = @p1 ORDER BY m.mp_rigapick, m.mp_riga", strDittaCorrente, strPacco)
             dttPacco = New DataTable
             CaricaTabella(dttPacco, dttMov)
             Return True
@@ -26,10 +27,6 @@ Partial Public Class CLERMPICK
 
     Public Overridable Function Sposta(ByVal lIdPick As Integer, ByVal lRigaPick As Integer, ByVal lRiga As Integer, ByVal strPaccoDest As String) As Boolean
         Try
-            If If(strPaccoDest, "").Trim = "" Then
-                ThrowRemoteEvent(New NTSEventArgs("E", "Selezionare il pacco di destinazione"))
-                Return False
-            End If
             oApp.EseguiSQL("UPDATE MOVPIC SET mp_pacco = @p4 WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_rigapick = @p2 AND mp_riga = @p3",
                            strDittaCorrente, lIdPick, lRigaPick, lRiga, strPaccoDest)
             Return True
@@ -58,19 +55,9 @@ Partial Public Class CLERMPICK
         End Try
     End Function
 
-    ''' <summary>Deletes the package strPacco (its code, or its combo label "code description") of the picking, once empty.</summary>
     Public Overridable Function EliminaPacco(ByVal strPacco As String) As Boolean
         Try
-            Dim strCod As String = If(strPacco, "").Trim.Split(" "c)(0)
-            If oApp.ApriQuery("SELECT mp_riga FROM MOVPIC WHERE codditt = @p0 AND mp_idpick = @p1 AND mp_pacco = @p2",
-                              strDittaCorrente, lIdPickCorr, strCod).Rows.Count > 0 Then
-                ThrowRemoteEvent(New NTSEventArgs("E", "Il pacco " & strCod & " contiene ancora degli articoli: impossibile cancellarlo"))
-                Return False
-            End If
-            If oApp.EseguiSQL("DELETE FROM PACPICK WHERE codditt = @p0 AND pp_idpick = @p1 AND pp_codpacco = @p2", strDittaCorrente, lIdPickCorr, strCod) = 0 Then
-                ThrowRemoteEvent(New NTSEventArgs("E", "Il pacco " & strCod & " non esiste"))
-                Return False
-            End If
+            oApp.EseguiSQL("DELETE FROM PACPICK WHERE codditt = @p0 AND pp_idpick = @p1 AND pp_codpacco = @p2", strDittaCorrente, lIdPickCorr, strPacco)
             Return True
         Catch ex As Exception
             Return Errore(ex)

@@ -246,7 +246,7 @@ Partial Public Class FRMRMPICK
       End If
 
       ' Only the grid of the split package is reloaded.
-      If bGrPacco1 Then
+      If bGrPacco1 Or Not grPacco2.Enabled Then
         If Not oClePick.SpezzaPacc(dtrPickRiga, NTSCDec(sQuant), 1) Then Exit Sub
         CaricaPacco(1, cbPacco1.SelectedValue, dtt)
       Else
@@ -293,7 +293,7 @@ Partial Public Class FRMRMPICK
         Next
 
         ' elimina il pacco selezionato
-        If Not oClePick.EliminaPacco(NTSCStr(cbPacco1.SelectedItem)) Then Exit Sub
+        If Not oClePick.EliminaPacco(NTSCStr(cbPacco1.SelectedValue)) Then Exit Sub
 
         ' rilegge tabella dei pacchi per aggiornare la tabella delle combo
         If Not oClePick.ApriUdC(NTSCInt(oClePick.dsShared.Tables("TESTPIC").Rows(0).Item("tp_idpick")), dttCmb) Then Exit Sub
