@@ -23,7 +23,12 @@ Partial Public Class CLERMPICK
             If dttNextUdC.Rows.Count > 0 Then
                 'articolo successivo di un'unita' di carico con piu' articoli
                 Dim dtrNext As DataRow = dttNextUdC.Rows(0)
-                dttNextUdC.Rows.RemoveAt(0)
+                'la coda resta senza l'articolo preso, che si legge ancora dalla tabella di prima
+                Dim dttResto As DataTable = dttNextUdC.Clone
+                For i As Integer = 1 To dttNextUdC.Rows.Count - 1
+                    dttResto.ImportRow(dttNextUdC.Rows(i))
+                Next
+                dttNextUdC = dttResto
                 bDaMultiUdC = dttNextUdC.Rows.Count > 0
                 bUdC = True
                 If RigaArticolo(NTSCStr(dtrNext!ud_codart)) Is Nothing Then
@@ -347,10 +352,16 @@ Partial Public Class CLERMPICK
         End Try
     End Function
 
-    ''' <summary>Checks a location of warehouse lMagaz and gives back its code as the warehouse writes it.</summary>
+    ''' <summary>
+    ''' Checks a location of warehouse lMagaz and gives back its code as the warehouse writes it; the placeholder of the
+    ''' articles without locations becomes the blank location their stock is kept at.
+    ''' </summary>
     Public Overridable Function TrascoUbicaz(ByRef strUbic As String, ByVal lMagaz As Integer) As Boolean
         Try
-            If strUbic = strSenzaUbic Then Return True
+            If strUbic = strSenzaUbic Then
+                strUbic = ""
+                Return True
+            End If
             Dim dtt As DataTable = oApp.ApriQuery("SELECT ub_ubicaz FROM ANAUBIC WHERE codditt = @p0 AND ub_magaz = @p1 AND ub_ubicaz = @p2 COLLATE NOCASE",
                                                   strDittaCorrente, lMagaz, strUbic.Trim)
             If dtt.Rows.Count = 0 Then

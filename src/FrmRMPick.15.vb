@@ -350,7 +350,7 @@ Partial Public Class FRMRMPICK
                             edArtico.Text = ""
                             ' ---
                             If oClePick.bCambioAutoLotto Then
-                                edLotto.Text = NTSCStr(dttDati.Rows(0)!llotto)
+                                edLotto.Text = NTSCStr(dttDati.Rows(0)!xx_lottox)
                                 edLotto_KeyDown(Me, New KeyEventArgs(Keys.Enter))
                             End If
                             ' ---

@@ -344,7 +344,7 @@ Public Class NTSComboBox
 
     ''' <summary>Mono drops the selection when rows are added to the bound list; keep it, as WinForms on .NET does.</summary>
     Protected Overrides Sub SetItemsCore(ByVal value As System.Collections.IList)
-        Dim valore As Object = If(SelectedIndex >= 0 AndAlso Bound, MyBase.SelectedValue, Nothing)
+        Dim valore As Object = If(SelectedIndex >= 0 AndAlso SelectedIndex < value.Count AndAlso Bound, MyBase.SelectedValue, Nothing)
         MyBase.SetItemsCore(value)
         If valore IsNot Nothing AndAlso SelectedIndex < 0 Then SelectedIndex = IndexOfValue(valore)
     End Sub
