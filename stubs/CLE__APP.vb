@@ -90,18 +90,6 @@ Public Class CLE__APP
     End Sub
 
 #Region "Database"
-    Public ReadOnly Property Db As SqliteConnection
-        Get
-            Return oDb
-        End Get
-    End Property
-
-    Public ReadOnly Property DbFile As String
-        Get
-            Return strDbFile
-        End Get
-    End Property
-
     Private Function Comando(ByVal strSQL As String, ByVal valori() As Object) As SqliteCommand
         Dim cmd As New SqliteCommand(strSQL, oDb)
         If valori IsNot Nothing Then
