@@ -7,14 +7,20 @@ Partial Public Class CLERMPICK
     End Function
 
     ''' <summary>
-    ''' Deletes the picking in progress: its packages and checks go, and its pick notes become free again (ListaNuovo).
+    ''' Deletes the picking in progress: its packages go, and its pick notes are put back as they were when the picking
+    ''' was taken (CreaUdC), free again (ListaNuovo).
     ''' </summary>
     Public Overridable Function Cancella() As Boolean
         Try
             oApp.EseguiSQL("DELETE FROM PACPICK WHERE codditt = @p0 AND pp_idpick = @p1", strDittaCorrente, lIdPickCorr)
-            oApp.EseguiSQL("UPDATE MOVPIC SET mp_quantriscr = 0, mp_pacco = '' WHERE codditt = @p0 AND mp_idpick = @p1",
-                           strDittaCorrente, lIdPickCorr)
-            oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = '', tp_opnomest = '' WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPickCorr)
+            For Each strSQL As String In {"DELETE FROM TESTPIC WHERE codditt = @p0 AND tp_idpick = @p1",
+                                          "INSERT INTO TESTPIC SELECT * FROM TESTPICINIZ WHERE codditt = @p0 AND tp_idpick = @p1",
+                                          "DELETE FROM TESTPICINIZ WHERE codditt = @p0 AND tp_idpick = @p1",
+                                          "DELETE FROM MOVPIC WHERE codditt = @p0 AND mp_idpick = @p1",
+                                          "INSERT INTO MOVPIC SELECT * FROM MOVPICINIZ WHERE codditt = @p0 AND mp_idpick = @p1",
+                                          "DELETE FROM MOVPICINIZ WHERE codditt = @p0 AND mp_idpick = @p1"}
+                oApp.EseguiSQL(strSQL, strDittaCorrente, lIdPickCorr)
+            Next
             Return True
         Catch ex As Exception
             Return Errore(ex)

@@ -377,6 +377,7 @@ Partial Public Class CLERMPICK
 
     ''' <summary>
     ''' The picking row that takes the scan read at location strUbic (the focused row first); Nothing when none does.
+    ''' A row with pieces checked into a package other than the one in use gives the rest to a new row, which takes the scan.
     ''' </summary>
     Public Overridable Function VerificaUbicazioneInGriglia(ByVal strUbic As String, ByVal dttDati As DataTable, ByRef dtrSelected As DataRow,
                                                             ByVal dtrCorrente As DataRow) As Boolean
@@ -384,14 +385,20 @@ Partial Public Class CLERMPICK
             dtrSelected = Nothing
             If dtrCorrente IsNot Nothing AndAlso RigaCompatibile(dtrCorrente, dttDati.Rows(0), strUbic) Then
                 dtrSelected = dtrCorrente
-                Return True
+            Else
+                For Each dtr As DataRow In dsShared.Tables("MOVPIC").Rows
+                    If RigaCompatibile(dtr, dttDati.Rows(0), strUbic) Then
+                        dtrSelected = dtr
+                        Exit For
+                    End If
+                Next
             End If
-            For Each dtr As DataRow In dsShared.Tables("MOVPIC").Rows
-                If RigaCompatibile(dtr, dttDati.Rows(0), strUbic) Then
-                    dtrSelected = dtr
-                    Exit For
-                End If
-            Next
+            'i pezzi gia' riscontrati in un altro pacco restano nel loro pacco: il resto della riga prosegue in una riga sua
+            If dtrSelected IsNot Nothing AndAlso NTSCDec(dtrSelected!mp_quantriscr) > 0 AndAlso NTSCStr(dtrSelected!mp_pacco) <> "" AndAlso
+               NTSCStr(dtrSelected!mp_pacco) <> strPaccoGlob Then
+                dtrSelected = NuovaRigaDa(dtrSelected, NTSCDec(dtrSelected!mp_quant) - NTSCDec(dtrSelected!mp_quantriscr))
+                Return SalvaMov()
+            End If
             Return True
         Catch ex As Exception
             Return Errore(ex)

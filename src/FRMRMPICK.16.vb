@@ -59,6 +59,8 @@ Partial Public Class FRMRMPICK
             pnTagl.Enabled = False
             pnLotto.Visible = False
             pnLotto.Enabled = False
+            pnMatr.Visible = False
+            pnMatr.Enabled = False
             pnMenu.Visible = False
             pnMenu.Enabled = False
             pnInfo.Visible = False

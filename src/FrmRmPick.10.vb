@@ -124,6 +124,7 @@ Partial Public Class FRMRMPICK
             End If
 
             If Not oClePick.Spezza(grvPick.NTSGetCurrentDataRow(), NTSCDec(strNuovoQta), cbFiltro.SelectedValue, cbPaccoInUso.SelectedValue, dsPick) Then Exit Sub
+            Colora()
             ' AcceptChanges marks the split as the new baseline, so a later RejectChanges in
             ' edArtico_KeyDown cannot roll the split back.
             dsPick.AcceptChanges()

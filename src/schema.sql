@@ -44,6 +44,9 @@ CREATE TABLE MOVPIC (codditt TEXT, mp_idpick INTEGER, mp_rigapick INTEGER, mp_ri
   mp_commeca INTEGER DEFAULT 0, mp_lotto INTEGER DEFAULT 0, mp_codalflot TEXT DEFAULT '', mp_matric TEXT DEFAULT '', mp_tctaglia TEXT DEFAULT '',
   mp_ump TEXT DEFAULT '', mp_unmis TEXT DEFAULT '', mp_quant REAL DEFAULT 0, mp_quantriscr REAL DEFAULT 0, mp_colli REAL DEFAULT 0,
   mp_colliriscr REAL DEFAULT 0, mp_ubicaz TEXT DEFAULT '', mp_pacco TEXT DEFAULT '');
+-- the pick notes of a picking as they were when it was taken, put back when it is deleted
+CREATE TABLE TESTPICINIZ AS SELECT * FROM TESTPIC WHERE 0;
+CREATE TABLE MOVPICINIZ AS SELECT * FROM MOVPIC WHERE 0;
 -- packages of a picking; a negative code is the picking's fictitious package (pack after picking)
 CREATE TABLE PACPICK (codditt TEXT, pp_idpick INTEGER, pp_codpacco TEXT, pp_despall TEXT DEFAULT '', pp_codcvuo INTEGER DEFAULT 0, pp_multiprod TEXT DEFAULT 'N');
 

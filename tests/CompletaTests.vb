@@ -54,25 +54,40 @@ Public Class CompletaTests
         End Try
     End Sub
 
+    ''' <summary>The notes and rows of picking 2, as text.</summary>
+    Private Shared Function Picking2(ByVal frm As FRMRMPICK) As String
+        Dim righe As New List(Of String)
+        For Each strSQL As String In {"SELECT * FROM TESTPIC WHERE tp_idpick = 2 ORDER BY tp_rigapick", "SELECT * FROM MOVPIC WHERE mp_idpick = 2 ORDER BY mp_riga"}
+            righe.AddRange(Query(frm, strSQL).AsEnumerable.Select(Function(r) String.Join(";", r.ItemArray)))
+        Next
+        Return String.Join(vbLf, righe)
+    End Function
+
     <Fact>
-    Public Sub CancellaLiberaLeNoteEToglieIlLavoro()
+    Public Sub CancellaRidaLeNoteComeEranoPrimaDellaPresa()
         Dim frm As FRMRMPICK = Avvia(NuovoDb())
         Try
-            PrendiPicking(frm, 3)
-            Riscontra(frm, "A006", "5")
+            Dim strPrima As String = Picking2(frm)
+            PrendiPicking(frm, 2)
+            RiscontroTests.Leggi(frm, frm.edArtico, "A003")
+            RiscontroTests.Leggi(frm, frm.edMatr, "SN-777")
+            RiscontroTests.Leggi(frm, frm.edUbic, "B-02-01")
+            RiscontroTests.Leggi(frm, frm.edArtico, "A001")
+            RiscontroTests.Leggi(frm, frm.edUbic, "A-01-01")
+            Assert.Equal("SN-777B-02-01 A-01-01", Valore(frm, "SELECT GROUP_CONCAT(mp_matric || mp_ubicaz, ' ') FROM MOVPIC WHERE mp_idpick = 2 AND mp_quantriscr > 0"))
             frm.cmdOpzioni.PerformClick()
             AppDi(frm).Risposte.Enqueue("S")
             frm.cmdCancella.PerformClick()
             Assert.True(frm.pnInizio.Visible)
-            Assert.Equal(0L, Valore(frm, "SELECT COUNT(*) FROM PACPICK WHERE pp_idpick = 3"))
-            Assert.Equal(0.0, Valore(frm, "SELECT SUM(mp_quantriscr) FROM MOVPIC WHERE mp_idpick = 3"))
-            Assert.Equal(2L, Valore(frm, "SELECT COUNT(*) FROM MOVPIC WHERE mp_idpick = 3 AND mp_pacco = ''"))
-            frm.ckTuttiOperat.Checked = True
-            frm.cmdApri.PerformClick()
-            Assert.DoesNotContain("3", Colonna(frm.grvApri, "xx_codpick"))
-            frm.cmdAnnullaApri.PerformClick()
-            frm.cmdNuovo.PerformClick()
-            Assert.Contains("3", Colonna(frm.grvNuovo, "tb_codpick"))
+            Assert.Equal(0L, Valore(frm, "SELECT COUNT(*) FROM PACPICK WHERE pp_idpick = 2"))
+            Assert.Equal(strPrima, Picking2(frm))
+
+            'il prossimo operatore la riprende da capo: un'altra matricola va bene
+            PrendiPicking(frm, 2)
+            RiscontroTests.Leggi(frm, frm.edArtico, "A003")
+            RiscontroTests.Leggi(frm, frm.edMatr, "SN-888")
+            Assert.True(frm.pnUbicaz.Visible)
+            Assert.Equal(1, AppDi(frm).Messaggi.Count)
         Finally
             frm.Dispose()
         End Try

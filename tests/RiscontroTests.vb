@@ -3,7 +3,7 @@ Public Class RiscontroTests
     Private Shared ReadOnly Invio As New KeyEventArgs(Keys.Return)
 
     ''' <summary>Types strTesto into the field and presses Enter on it, as the reader does.</summary>
-    Private Shared Sub Leggi(ByVal frm As FRMRMPICK, ByVal ed As Control, ByVal strTesto As String)
+    Friend Shared Sub Leggi(ByVal frm As FRMRMPICK, ByVal ed As Control, ByVal strTesto As String)
         ed.Text = strTesto
         Select Case ed.Name
             Case "edArtico" : frm.edArtico_KeyDown(ed, New KeyEventArgs(Keys.Return))
@@ -37,6 +37,37 @@ Public Class RiscontroTests
             FocalizzaRiga(frm.grvPick, "mp_codart", "A001")
             Assert.Equal("V", frm.grvPick.NTSGetCurrentDataRow()!xx_status)
             Assert.True(frm.pnArtico.Visible)
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UnaRigaIniziataInUnPaccoProsegueNelPaccoInUso()
+        Dim frm As FRMRMPICK = Avvia(NuovoDb())
+        Try
+            PrendiPicking(frm, 1)
+            Leggi(frm, frm.edArtico, "A001")
+            For i As Integer = 1 To 3
+                Leggi(frm, frm.edUbic, "A-01-01")
+            Next
+            frm.cmdUbicaz.PerformClick()
+            frm.cmdInfoPacco.PerformClick()
+            frm.cmdCreaPacco.PerformClick()
+            frm.cbPaccoInUso.SelectedValue = "101"
+            frm.cmdPick.PerformClick()
+            Leggi(frm, frm.edArtico, "A001")
+            Leggi(frm, frm.edUbic, "A-01-01")
+            Assert.Equal("", String.Join("|", AppDi(frm).Messaggi))
+            Assert.Equal({"100 3 3", "101 7 1"}, Query(frm, "SELECT mp_pacco || ' ' || CAST(mp_quant AS INTEGER) || ' ' || CAST(mp_quantriscr AS INTEGER) FROM MOVPIC" &
+                                                         " WHERE mp_idpick = 1 AND mp_codart = 'A001' ORDER BY mp_riga").AsEnumerable.Select(Function(r) r(0).ToString))
+            'ogni pacco mostra solo i suoi pezzi
+            frm.cmdUbicaz.PerformClick()
+            frm.cmdInfoPacco.PerformClick()
+            frm.cbPacco1.SelectedValue = "100"
+            Assert.Equal({"3"}, Colonna(frm.grvPacco1, "xx_p1quant").Select(Function(q) CDec(q).ToString("0")))
+            frm.cbPacco1.SelectedValue = "101"
+            Assert.Equal({"1"}, Colonna(frm.grvPacco1, "xx_p1quantriscr").Select(Function(q) CDec(q).ToString("0")))
         Finally
             frm.Dispose()
         End Try
@@ -357,6 +388,7 @@ Public Class RiscontroTests
             Assert.Equal(3.0, CDbl(Riga(frm, 2, 1, 2)!mp_quant))
             Assert.Equal(2.0, CDbl(Riga(frm, 2, 1, 3)!mp_quant))
             Assert.Equal(3, CInt(frm.grvPick.NTSGetCurrentDataRow()!mp_riga))
+            Assert.Equal({"G", "G", "G"}, Colonna(frm.grvPick, "xx_status"))
         Finally
             frm.Dispose()
         End Try
