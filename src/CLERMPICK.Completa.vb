@@ -95,12 +95,18 @@ Partial Public Class CLERMPICK
 
     ''' <summary>
     ''' Completes the picking: with a document type (B delivery note, A invoice, C receipt) it creates the document from the
-    ''' checked rows and returns its year, series and number; the notes flagged tp_flchiusa = 'S' take the checked
-    ''' quantities; the picking is closed ('C').
+    ''' checked rows, with the customer's currency and prices-with-VAT flag, takes their quantities out of the stock of their
+    ''' locations and returns its year, series and number (number 0: no checked row, no document); the notes flagged
+    ''' tp_flchiusa = 'S' take the checked quantities; the picking is closed ('C').
     ''' </summary>
     Public Overridable Function Completa(ByVal strTipoDoc As String, ByRef lAnno As Integer, ByRef strSerie As String, ByRef lNumDoc As Integer) As Boolean
         Try
-            If strTipoDoc.Trim <> "" Then
+            'righe del documento: le righe riscontrate del picking; senza righe il documento non si crea
+            Dim dttMov As DataTable = oApp.ApriQuery("SELECT m.*, a.ar_descr FROM MOVPIC m LEFT JOIN ARTICO a ON a.codditt = m.codditt AND a.ar_codart = m.mp_codart" &
+                                                     " WHERE m.codditt = @p0 AND m.mp_idpick = @p1 AND m.mp_quantriscr > 0 ORDER BY m.mp_rigapick, m.mp_riga",
+                                                     strDittaCorrente, lIdPickCorr)
+            lNumDoc = 0
+            If strTipoDoc.Trim <> "" AndAlso dttMov.Rows.Count > 0 Then
                 lAnno = Date.Today.Year
                 Select Case strTipoDoc
                     Case "B" : strSerie = strSerieDDT
@@ -110,8 +116,9 @@ Partial Public Class CLERMPICK
                 lNumDoc = CInt(oApp.ApriQuery("SELECT COALESCE(MAX(tm_numdoc), 0) + 1 AS xx_num FROM TESTMAG WHERE codditt = @p0 AND tm_tipork = @p1" &
                                               " AND tm_anno = @p2 AND tm_serie = @p3", strDittaCorrente, strTipoDoc, lAnno, strSerie).Rows(0)!xx_num)
                 Dim dttTest As DataTable = oApp.ApriQuery("SELECT tp_conto, tp_coddest, tp_codvett, SUM(tp_totcoll) AS xx_colli, SUM(tp_peso) AS xx_peso," &
-                                                          " SUM(tp_pesonetto) AS xx_pesonetto, MAX(tp_aspetto) AS xx_aspetto FROM TESTPIC" &
-                                                          " WHERE codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPickCorr)
+                                                          " SUM(tp_pesonetto) AS xx_pesonetto, MAX(tp_aspetto) AS xx_aspetto, MAX(a.an_scorpo) AS xx_scorpo," &
+                                                          " MAX(a.an_valuta) AS xx_valuta FROM TESTPIC LEFT JOIN ANAGRA a ON a.codditt = TESTPIC.codditt AND a.an_conto = tp_conto" &
+                                                          " WHERE TESTPIC.codditt = @p0 AND tp_idpick = @p1", strDittaCorrente, lIdPickCorr)
                 Dim dttPacchi As DataTable = oApp.ApriQuery("SELECT COUNT(*) AS xx_num FROM PACPICK WHERE codditt = @p0 AND pp_idpick = @p1" &
                                                             " AND CAST(pp_codpacco AS INTEGER) >= 0 AND EXISTS (SELECT 1 FROM MOVPIC m WHERE m.codditt = PACPICK.codditt" &
                                                             " AND m.mp_idpick = PACPICK.pp_idpick AND m.mp_pacco = PACPICK.pp_codpacco)", strDittaCorrente, lIdPickCorr)
@@ -119,23 +126,27 @@ Partial Public Class CLERMPICK
                     Dim dColli As Double = If(bRiportaPesoColliNota, CDbl(!xx_colli), 0)
                     If bUsaNumeroPacchiComeColli Then dColli = CDbl(dttPacchi.Rows(0)!xx_num)
                     oApp.EseguiSQL("INSERT INTO TESTMAG (codditt, tm_tipork, tm_anno, tm_serie, tm_numdoc, tm_datdoc, tm_conto, tm_coddest, tm_codvett, tm_magaz," &
-                                   " tm_totcoll, tm_peso, tm_pesonetto, tm_aspetto, tm_idpick) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14)",
+                                   " tm_totcoll, tm_peso, tm_pesonetto, tm_aspetto, tm_idpick, tm_scorpo, tm_valuta) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9," &
+                                   " @p10, @p11, @p12, @p13, @p14, @p15, @p16)",
                                    strDittaCorrente, strTipoDoc, lAnno, strSerie, lNumDoc, Date.Today.ToString("yyyy-MM-dd"), !tp_conto, !tp_coddest, !tp_codvett, lMaga,
                                    dColli, If(bRiportaPesoColliNota, CDbl(!xx_peso), 0), If(bRiportaPesoColliNota, CDbl(!xx_pesonetto), 0),
-                                   If(bRiportaPesoColliNota, !xx_aspetto.ToString, ""), lIdPickCorr)
+                                   If(bRiportaPesoColliNota, !xx_aspetto.ToString, ""), lIdPickCorr, !xx_scorpo, !xx_valuta)
                 End With
                 oApp.EseguiSQL("INSERT INTO KEYMAG (codditt, km_tipork, km_anno, km_serie, km_numdoc, km_magaz) VALUES (@p0, @p1, @p2, @p3, @p4, @p5)",
                                strDittaCorrente, strTipoDoc, lAnno, strSerie, lNumDoc, lMaga)
-                'righe del documento: le righe riscontrate del picking
-                Dim dttMov As DataTable = oApp.ApriQuery("SELECT m.*, a.ar_descr FROM MOVPIC m LEFT JOIN ARTICO a ON a.codditt = m.codditt AND a.ar_codart = m.mp_codart" &
-                                                         " WHERE m.codditt = @p0 AND m.mp_idpick = @p1 AND m.mp_quantriscr > 0 ORDER BY m.mp_rigapick, m.mp_riga",
-                                                         strDittaCorrente, lIdPickCorr)
                 For i As Integer = 0 To dttMov.Rows.Count - 1
                     With dttMov.Rows(i)
                         oApp.EseguiSQL("INSERT INTO MOVMAG (codditt, mm_tipork, mm_anno, mm_serie, mm_numdoc, mm_riga, mm_codart, mm_descr, mm_unmis, mm_quant, mm_fase," &
                                        " mm_commeca, mm_lotto, mm_matric, mm_tctaglia, mm_ubicaz, mm_magaz, mm_stasino) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8," &
                                        " @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, 'S')", strDittaCorrente, strTipoDoc, lAnno, strSerie, lNumDoc, i + 1,
                                        !mp_codart, !ar_descr, !mp_unmis, !mp_quantriscr, !mp_fase, !mp_commeca, !mp_lotto, !mp_matric, !mp_tctaglia, !mp_ubicaz, lMaga)
+                        'la riga toglie la sua quantita' dalla giacenza dell'ubicazione; dove non ce n'e' la giacenza va sotto zero
+                        Dim valori() As Object = {strDittaCorrente, !mp_codart, lMaga, !mp_ubicaz, !mp_lotto, !mp_commeca, !mp_tctaglia, !mp_quantriscr}
+                        If oApp.EseguiSQL("UPDATE ESISTUBI SET eu_quant = eu_quant - @p7 WHERE codditt = @p0 AND eu_codart = @p1 AND eu_magaz = @p2" &
+                                          " AND eu_ubicaz = @p3 AND eu_lotto = @p4 AND eu_commeca = @p5 AND eu_tctaglia = @p6", valori) = 0 Then
+                            oApp.EseguiSQL("INSERT INTO ESISTUBI (codditt, eu_codart, eu_magaz, eu_ubicaz, eu_lotto, eu_commeca, eu_tctaglia, eu_quant)" &
+                                           " VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, -@p7)", valori)
+                        End If
                     End With
                 Next
             End If
@@ -150,7 +161,7 @@ Partial Public Class CLERMPICK
         End Try
     End Function
 
-    ''' <summary>Prices-with-VAT flag (tm_scorpo) and currency flag (tm_valuta) of a document; False when it does not exist.</summary>
+    ''' <summary>Currency (tm_valuta, 0 = the company's) and prices-with-VAT flag (tm_scorpo, S/N) of a document; False when it does not exist.</summary>
     Public Overridable Function GetScorpoValuta(ByVal strTipoDoc As String, ByVal lAnno As Integer, ByVal strSerie As String, ByVal lNum As Integer,
                                                 ByRef nScorpo As Integer, ByRef strScorpoValuta As String) As Boolean
         Try
@@ -160,8 +171,8 @@ Partial Public Class CLERMPICK
                 ThrowRemoteEvent(New NTSEventArgs("E", "Documento " & strTipoDoc & " " & lAnno & "/" & strSerie & "/" & lNum & " inesistente"))
                 Return False
             End If
-            nScorpo = CInt(dtt.Rows(0)!tm_scorpo)
-            strScorpoValuta = dtt.Rows(0)!tm_valuta.ToString
+            nScorpo = CInt(dtt.Rows(0)!tm_valuta)
+            strScorpoValuta = dtt.Rows(0)!tm_scorpo.ToString
             Return True
         Catch ex As Exception
             Return Errore(ex)

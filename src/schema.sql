@@ -29,7 +29,8 @@ CREATE TABLE ESISTUBI (codditt TEXT, eu_codart TEXT, eu_magaz INTEGER, eu_ubicaz
 CREATE TABLE UDC (codditt TEXT, ud_codudc TEXT, ud_codart TEXT, ud_lotto INTEGER DEFAULT 0, ud_quant REAL DEFAULT 1, ud_bloccata TEXT DEFAULT 'N');
 
 -- customers, carriers, destinations
-CREATE TABLE ANAGRA (codditt TEXT, an_conto INTEGER, an_descr1 TEXT, an_cap TEXT, an_citta TEXT);
+-- an_scorpo = 'S': prices including VAT; an_valuta = currency code, 0 = the company's
+CREATE TABLE ANAGRA (codditt TEXT, an_conto INTEGER, an_descr1 TEXT, an_cap TEXT, an_citta TEXT, an_scorpo TEXT DEFAULT 'N', an_valuta INTEGER DEFAULT 0);
 CREATE TABLE TABVETT (codditt TEXT, tb_codvett INTEGER, tb_desvett TEXT);
 CREATE TABLE DESTDIV (codditt TEXT, dd_conto INTEGER, dd_coddest INTEGER, dd_nomdest TEXT, dd_cap TEXT, dd_citta TEXT);
 
@@ -53,7 +54,7 @@ CREATE TABLE PACPICK (codditt TEXT, pp_idpick INTEGER, pp_codpacco TEXT, pp_desp
 -- documents created on completion
 CREATE TABLE TESTMAG (codditt TEXT, tm_tipork TEXT, tm_anno INTEGER, tm_serie TEXT, tm_numdoc INTEGER, tm_datdoc TEXT, tm_conto INTEGER,
   tm_coddest INTEGER DEFAULT 0, tm_codvett INTEGER DEFAULT 0, tm_magaz INTEGER, tm_totcoll REAL DEFAULT 0, tm_peso REAL DEFAULT 0,
-  tm_pesonetto REAL DEFAULT 0, tm_aspetto TEXT DEFAULT '', tm_scorpo INTEGER DEFAULT 0, tm_valuta TEXT DEFAULT 'N', tm_idpick INTEGER);
+  tm_pesonetto REAL DEFAULT 0, tm_aspetto TEXT DEFAULT '', tm_scorpo TEXT DEFAULT 'N', tm_valuta INTEGER DEFAULT 0, tm_idpick INTEGER);
 CREATE TABLE MOVMAG (codditt TEXT, mm_tipork TEXT, mm_anno INTEGER, mm_serie TEXT, mm_numdoc INTEGER, mm_riga INTEGER, mm_codart TEXT,
   mm_descr TEXT, mm_unmis TEXT, mm_quant REAL, mm_fase INTEGER DEFAULT 0, mm_commeca INTEGER DEFAULT 0, mm_lotto INTEGER DEFAULT 0,
   mm_matric TEXT DEFAULT '', mm_tctaglia TEXT DEFAULT '', mm_ubicaz TEXT DEFAULT '', mm_magaz INTEGER, mm_stasino TEXT DEFAULT 'N');

@@ -25,8 +25,8 @@ INSERT INTO ESISTUBI VALUES
   ('PROVA', 'A006', 2, '', 0, 0, '', 200, '2026-12-10'), ('PROVA', 'A001', 2, '', 0, 0, '', 50, '2026-12-10');
 INSERT INTO UDC VALUES ('PROVA', 'U0001', 'A002', 1, 5, 'N'), ('PROVA', 'U0002', 'A001', 0, 10, 'N'), ('PROVA', 'U0002', 'A003', 0, 1, 'N'),
   ('PROVA', 'U0002', 'A006', 0, 4, 'N');
-INSERT INTO ANAGRA VALUES ('PROVA', 1001, 'Rossi Costruzioni Spa', '20100', 'Milano'), ('PROVA', 1002, 'Bianchi Officine Srl', '10121', 'Torino'),
-  ('PROVA', 1003, 'Verdi Ferramenta', '40121', 'Bologna');
+INSERT INTO ANAGRA VALUES ('PROVA', 1001, 'Rossi Costruzioni Spa', '20100', 'Milano', 'N', 2), ('PROVA', 1002, 'Bianchi Officine Srl', '10121', 'Torino', 'S', 0),
+  ('PROVA', 1003, 'Verdi Ferramenta', '40121', 'Bologna', 'N', 0);
 INSERT INTO TABVETT VALUES ('PROVA', 1, 'Corriere Veloce'), ('PROVA', 2, 'Trasporti Nord');
 INSERT INTO DESTDIV VALUES ('PROVA', 1001, 1, 'Cantiere Rossi Monza', '20900', 'Monza');
 INSERT INTO TESTPIC (codditt, tp_idpick, tp_rigapick, tp_conto, tp_codvett, tp_coddest, tp_magaz, tp_tiporkp, tp_note, tp_mxnumdoc, tp_mxserie, tp_datdoc) VALUES

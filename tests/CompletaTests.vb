@@ -154,6 +154,47 @@ Public Class CompletaTests
         End Try
     End Sub
 
+    Private Shared ReadOnly ConDocumento() As String = {"BSRMPICK|OPZIONI|.|ChiediCreazioneDocumento|-1", "BSRMPICK|OPZIONI|.|StampaDopoCreazioneDoc|-1", QtaLibera}
+
+    ''' <summary>Concludes the picking, confirms the differences and creates a DDT, as the operator does.</summary>
+    Private Shared Sub ConcludiConDDT(ByVal frm As FRMRMPICK)
+        frm.cmdOpzioni.PerformClick()
+        frm.cmdConcludi.PerformClick()
+        frm.cmdConfDiff.PerformClick()
+        AppDi(frm).Risposte.Enqueue("S")
+        frm.cmdCreaDDT.PerformClick()
+        Assert.True(frm.pnInizio.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub SenzaRigheRiscontrateNonSiCreaIlDocumento()
+        Dim frm As FRMRMPICK = Avvia(NuovoDb(), impostazioni:=ConDocumento)
+        Try
+            PrendiPicking(frm, 2)
+            ConcludiConDDT(frm)
+            Assert.Equal(0L, Valore(frm, "SELECT COUNT(*) FROM TESTMAG"))
+            Assert.False(Directory.Exists(AppDi(frm).StampeDir))
+            Assert.Equal("C", Valore(frm, "SELECT MIN(tp_stato) FROM TESTPIC WHERE tp_idpick = 2"))
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub IlDocumentoTogliendoLaGiacenzaSegueLaValutaDelCliente()
+        Dim frm As FRMRMPICK = Avvia(NuovoDb(), impostazioni:=ConDocumento)
+        Try
+            PrendiPicking(frm, 1)
+            Riscontra(frm, "A001", "10")
+            ConcludiConDDT(frm)
+            Assert.Equal(110.0, CDbl(Valore(frm, "SELECT eu_quant FROM ESISTUBI WHERE eu_codart = 'A001' AND eu_magaz = 1 AND eu_ubicaz = 'A-01-01'")))
+            'il cliente 1001 e' in valuta estera
+            Assert.Contains("program: BSVEBOLL Reports3", File.ReadAllText(Path.Combine(AppDi(frm).StampeDir, "BSVEBOLV.txt")))
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CompletaSenzaDocumentoChiudeEAggiornaSoloLeNoteSegnate()
         Dim frm As FRMRMPICK = Avvia(NuovoDb(), impostazioni:={QtaLibera})
