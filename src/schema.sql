@@ -1,5 +1,5 @@
 -- SytaVan picking: the tables the picking screen reads and writes (SQLite).
--- Every table carries codditt (the company).
+-- Every table carries codditt (the company). Numbers with decimals are DOUBLE: Mono.Data.Sqlite reads REAL as single precision.
 
 CREATE TABLE SETTINGS (codditt TEXT NOT NULL DEFAULT '', programma TEXT, sezione TEXT, sottosez TEXT, chiave TEXT, valore TEXT);
 
@@ -18,15 +18,15 @@ CREATE TABLE TABTAGL (codditt TEXT, tb_codtagl INTEGER, tb_destagl TEXT,
   tb_dest13 TEXT DEFAULT '', tb_dest14 TEXT DEFAULT '', tb_dest15 TEXT DEFAULT '', tb_dest16 TEXT DEFAULT '', tb_dest17 TEXT DEFAULT '', tb_dest18 TEXT DEFAULT '',
   tb_dest19 TEXT DEFAULT '', tb_dest20 TEXT DEFAULT '', tb_dest21 TEXT DEFAULT '', tb_dest22 TEXT DEFAULT '', tb_dest23 TEXT DEFAULT '', tb_dest24 TEXT DEFAULT '');
 CREATE TABLE ANALOTTI (codditt TEXT, alo_codart TEXT, alo_lotto INTEGER, alo_lottox TEXT);
-CREATE TABLE BARCODE (codditt TEXT, bc_code TEXT, bc_codart TEXT, bc_unmis TEXT, bc_fase INTEGER DEFAULT 0, bc_tagl TEXT DEFAULT '', bc_quant REAL DEFAULT 1);
+CREATE TABLE BARCODE (codditt TEXT, bc_code TEXT, bc_codart TEXT, bc_unmis TEXT, bc_fase INTEGER DEFAULT 0, bc_tagl TEXT DEFAULT '', bc_quant DOUBLE DEFAULT 1);
 CREATE TABLE COMMESS (codditt TEXT, co_comme INTEGER, co_descr1 TEXT);
 
 -- stock by warehouse and location (eu_ubicaz = '' where the warehouse has no locations); eu_dtultcar = last load date
 CREATE TABLE ESISTUBI (codditt TEXT, eu_codart TEXT, eu_magaz INTEGER, eu_ubicaz TEXT DEFAULT '', eu_lotto INTEGER DEFAULT 0,
-  eu_commeca INTEGER DEFAULT 0, eu_tctaglia TEXT DEFAULT '', eu_quant REAL DEFAULT 0, eu_dtultcar TEXT DEFAULT '');
+  eu_commeca INTEGER DEFAULT 0, eu_tctaglia TEXT DEFAULT '', eu_quant DOUBLE DEFAULT 0, eu_dtultcar TEXT DEFAULT '');
 
 -- load units (UdC) scanned at picking: one row per article held; ud_bloccata = 'S' once processed
-CREATE TABLE UDC (codditt TEXT, ud_codudc TEXT, ud_codart TEXT, ud_lotto INTEGER DEFAULT 0, ud_quant REAL DEFAULT 1, ud_bloccata TEXT DEFAULT 'N');
+CREATE TABLE UDC (codditt TEXT, ud_codudc TEXT, ud_codart TEXT, ud_lotto INTEGER DEFAULT 0, ud_quant DOUBLE DEFAULT 1, ud_bloccata TEXT DEFAULT 'N');
 
 -- customers, carriers, destinations
 -- an_scorpo = 'S': prices including VAT; an_valuta = currency code, 0 = the company's
@@ -38,13 +38,13 @@ CREATE TABLE DESTDIV (codditt TEXT, dd_conto INTEGER, dd_coddest INTEGER, dd_nom
 -- tp_opnomest = the operator who took it
 CREATE TABLE TESTPIC (codditt TEXT, tp_idpick INTEGER, tp_rigapick INTEGER, tp_conto INTEGER, tp_codvett INTEGER DEFAULT 0, tp_coddest INTEGER DEFAULT 0,
   tp_magaz INTEGER, tp_tiporkp TEXT, tp_note TEXT DEFAULT '', tp_mxnumdoc INTEGER DEFAULT 0, tp_mxserie TEXT DEFAULT ' ', tp_datdoc TEXT,
-  tp_flchiusa TEXT DEFAULT 'N', tp_totcoll REAL DEFAULT 0, tp_peso REAL DEFAULT 0, tp_pesonetto REAL DEFAULT 0, tp_aspetto TEXT DEFAULT '',
+  tp_flchiusa TEXT DEFAULT 'N', tp_totcoll DOUBLE DEFAULT 0, tp_peso DOUBLE DEFAULT 0, tp_pesonetto DOUBLE DEFAULT 0, tp_aspetto TEXT DEFAULT '',
   tp_opnomest TEXT DEFAULT '', tp_stato TEXT DEFAULT '');
 -- picking rows; mp_pacco = code of the package the row sits in ('' = none yet)
 CREATE TABLE MOVPIC (codditt TEXT, mp_idpick INTEGER, mp_rigapick INTEGER, mp_riga INTEGER, mp_codart TEXT, mp_fase INTEGER DEFAULT 0,
   mp_commeca INTEGER DEFAULT 0, mp_lotto INTEGER DEFAULT 0, mp_codalflot TEXT DEFAULT '', mp_matric TEXT DEFAULT '', mp_tctaglia TEXT DEFAULT '',
-  mp_ump TEXT DEFAULT '', mp_unmis TEXT DEFAULT '', mp_quant REAL DEFAULT 0, mp_quantriscr REAL DEFAULT 0, mp_colli REAL DEFAULT 0,
-  mp_colliriscr REAL DEFAULT 0, mp_ubicaz TEXT DEFAULT '', mp_pacco TEXT DEFAULT '');
+  mp_ump TEXT DEFAULT '', mp_unmis TEXT DEFAULT '', mp_quant DOUBLE DEFAULT 0, mp_quantriscr DOUBLE DEFAULT 0, mp_colli DOUBLE DEFAULT 0,
+  mp_colliriscr DOUBLE DEFAULT 0, mp_ubicaz TEXT DEFAULT '', mp_pacco TEXT DEFAULT '');
 -- the pick notes of a picking as they were when it was taken, put back when it is deleted
 CREATE TABLE TESTPICINIZ AS SELECT * FROM TESTPIC WHERE 0;
 CREATE TABLE MOVPICINIZ AS SELECT * FROM MOVPIC WHERE 0;
@@ -53,15 +53,15 @@ CREATE TABLE PACPICK (codditt TEXT, pp_idpick INTEGER, pp_codpacco TEXT, pp_desp
 
 -- documents created on completion
 CREATE TABLE TESTMAG (codditt TEXT, tm_tipork TEXT, tm_anno INTEGER, tm_serie TEXT, tm_numdoc INTEGER, tm_datdoc TEXT, tm_conto INTEGER,
-  tm_coddest INTEGER DEFAULT 0, tm_codvett INTEGER DEFAULT 0, tm_magaz INTEGER, tm_totcoll REAL DEFAULT 0, tm_peso REAL DEFAULT 0,
-  tm_pesonetto REAL DEFAULT 0, tm_aspetto TEXT DEFAULT '', tm_scorpo TEXT DEFAULT 'N', tm_valuta INTEGER DEFAULT 0, tm_idpick INTEGER);
+  tm_coddest INTEGER DEFAULT 0, tm_codvett INTEGER DEFAULT 0, tm_magaz INTEGER, tm_totcoll DOUBLE DEFAULT 0, tm_peso DOUBLE DEFAULT 0,
+  tm_pesonetto DOUBLE DEFAULT 0, tm_aspetto TEXT DEFAULT '', tm_scorpo TEXT DEFAULT 'N', tm_valuta INTEGER DEFAULT 0, tm_idpick INTEGER);
 CREATE TABLE MOVMAG (codditt TEXT, mm_tipork TEXT, mm_anno INTEGER, mm_serie TEXT, mm_numdoc INTEGER, mm_riga INTEGER, mm_codart TEXT,
-  mm_descr TEXT, mm_unmis TEXT, mm_quant REAL, mm_fase INTEGER DEFAULT 0, mm_commeca INTEGER DEFAULT 0, mm_lotto INTEGER DEFAULT 0,
+  mm_descr TEXT, mm_unmis TEXT, mm_quant DOUBLE, mm_fase INTEGER DEFAULT 0, mm_commeca INTEGER DEFAULT 0, mm_lotto INTEGER DEFAULT 0,
   mm_matric TEXT DEFAULT '', mm_tctaglia TEXT DEFAULT '', mm_ubicaz TEXT DEFAULT '', mm_magaz INTEGER, mm_stasino TEXT DEFAULT 'N');
 CREATE TABLE KEYMAG (codditt TEXT, km_tipork TEXT, km_anno INTEGER, km_serie TEXT, km_numdoc INTEGER, km_magaz INTEGER);
 
 -- print work tables
 CREATE TABLE TTSTCO (codditt TEXT, instid INTEGER, tt_riga INTEGER, tt_codart TEXT, tt_descr TEXT, tt_barcode TEXT DEFAULT '',
-  tt_pacco TEXT DEFAULT '', tt_despall TEXT DEFAULT '', tt_numpacco INTEGER DEFAULT 0, tt_quant REAL DEFAULT 0, tt_unmis TEXT DEFAULT '', tt_conto INTEGER DEFAULT 0);
+  tt_pacco TEXT DEFAULT '', tt_despall TEXT DEFAULT '', tt_numpacco INTEGER DEFAULT 0, tt_quant DOUBLE DEFAULT 0, tt_unmis TEXT DEFAULT '', tt_conto INTEGER DEFAULT 0);
 CREATE TABLE TTMOVPAC (codditt TEXT, instid INTEGER, tt_riga INTEGER, tt_pacco TEXT, tt_despall TEXT DEFAULT '', tt_numpacco INTEGER DEFAULT 0,
-  tt_codart TEXT, tt_descr TEXT, tt_unmis TEXT, tt_quant REAL, tt_lotto TEXT DEFAULT '', tt_matric TEXT DEFAULT '', tt_tctaglia TEXT DEFAULT '', tt_conto INTEGER DEFAULT 0);
+  tt_codart TEXT, tt_descr TEXT, tt_unmis TEXT, tt_quant DOUBLE, tt_lotto TEXT DEFAULT '', tt_matric TEXT DEFAULT '', tt_tctaglia TEXT DEFAULT '', tt_conto INTEGER DEFAULT 0);

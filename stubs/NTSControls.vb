@@ -226,6 +226,19 @@ Public Class NTSTextBoxNum
                            Optional ByVal dMin As Decimal = 0, Optional ByVal dMax As Decimal = 0)
         NTSFormat = strFormat
     End Sub
+
+    ''' <summary>Takes only what a number can hold: digits, the decimal separator, a sign.</summary>
+    Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
+        If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) AndAlso Not "+-".Contains(e.KeyChar) AndAlso
+           e.KeyChar.ToString <> Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator Then e.Handled = True
+        MyBase.OnKeyPress(e)
+    End Sub
+
+    ''' <summary>Left empty, or without a number, the box reads 0.</summary>
+    Protected Overrides Sub OnValidating(ByVal e As System.ComponentModel.CancelEventArgs)
+        If Not IsNumeric(Text) Then Text = "0"
+        MyBase.OnValidating(e)
+    End Sub
 End Class
 
 Public Class NTSCheckBox

@@ -72,15 +72,18 @@ Public Class InfoTests
             frm.cbEstremi.SelectedValue = "2"
             Assert.Equal({"G", "G"}, Colonna(frm.grvEstremi, "xx_colore"))
             frm.edColli.Text = "3" : frm.edColli_Validated(frm.edColli, EventArgs.Empty)
-            frm.edLordo.Text = "12" : frm.edLordo_Validated(frm.edLordo, EventArgs.Empty)
-            frm.edNetto.Text = "10" : frm.edNetto_Validated(frm.edNetto, EventArgs.Empty)
+            frm.edLordo.Text = "123456,78" : frm.edLordo_Validated(frm.edLordo, EventArgs.Empty)
+            frm.edNetto.Text = "3,2" : frm.edNetto_Validated(frm.edNetto, EventArgs.Empty)
             frm.edAspetto.Text = "Scatola" : frm.edAspetto_Validated(frm.edAspetto, EventArgs.Empty)
             frm.ckChiusa.Checked = False
             Dim dtt As DataTable = Query(frm, "SELECT tp_totcoll, tp_peso, tp_pesonetto, tp_aspetto, tp_flchiusa FROM TESTPIC WHERE tp_idpick = 1 ORDER BY tp_rigapick")
-            Assert.Equal({3.0, 12.0, 10.0}, {CDbl(dtt.Rows(1)!tp_totcoll), CDbl(dtt.Rows(1)!tp_peso), CDbl(dtt.Rows(1)!tp_pesonetto)})
+            Assert.Equal({3.0, 123456.78, 3.2}, {CDbl(dtt.Rows(1)!tp_totcoll), CDbl(dtt.Rows(1)!tp_peso), CDbl(dtt.Rows(1)!tp_pesonetto)})
             Assert.Equal({"Scatola", "N"}, {dtt.Rows(1)!tp_aspetto, dtt.Rows(1)!tp_flchiusa})
             Assert.Equal({0.0, "", "S"}, {CDbl(dtt.Rows(0)!tp_totcoll), dtt.Rows(0)!tp_aspetto, dtt.Rows(0)!tp_flchiusa})
 
+            frm.cbEstremi.SelectedValue = "1"
+            frm.cbEstremi.SelectedValue = "2"
+            Assert.Equal("123456,78", frm.edLordo.Text)
             frm.cmdCancAspetto.PerformClick()
             frm.edAspetto_Validated(frm.edAspetto, EventArgs.Empty)
             Assert.Equal("", Valore(frm, "SELECT tp_aspetto FROM TESTPIC WHERE tp_idpick = 1 AND tp_rigapick = 2"))
