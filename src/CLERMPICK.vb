@@ -103,9 +103,9 @@ Partial Public Class CLERMPICK
     Public Overridable Function CreaUdC(ByVal lIdPick As Integer, ByVal bImpacchettaDopo As Boolean) As Boolean
         Try
             'le note come erano prima della presa in carico, per la cancellazione del picking
-            oApp.EseguiSQL("INSERT INTO TESTPICINIZ SELECT * FROM TESTPIC WHERE codditt = @p0 AND tp_idpick = @p1 AND tp_stato = ''", strDittaCorrente, lIdPick)
-            oApp.EseguiSQL("INSERT INTO MOVPICINIZ SELECT * FROM MOVPIC WHERE codditt = @p0 AND mp_idpick = @p1 AND EXISTS (SELECT 1 FROM TESTPIC t" &
-                           " WHERE t.codditt = @p0 AND t.tp_idpick = @p1 AND t.tp_stato = '')", strDittaCorrente, lIdPick)
+            If oApp.EseguiSQL("INSERT INTO TESTPICINIZ SELECT * FROM TESTPIC WHERE codditt = @p0 AND tp_idpick = @p1 AND tp_stato = ''", strDittaCorrente, lIdPick) > 0 Then
+                oApp.EseguiSQL("INSERT INTO MOVPICINIZ SELECT * FROM MOVPIC WHERE codditt = @p0 AND mp_idpick = @p1", strDittaCorrente, lIdPick)
+            End If
             'il picking viene preso in carico dall'operatore: non e' piu' libero
             If oApp.EseguiSQL("UPDATE TESTPIC SET tp_stato = 'P', tp_opnomest = @p2" &
                               " WHERE codditt = @p0 AND tp_idpick = @p1 AND tp_stato = ''", strDittaCorrente, lIdPick, oApp.Operatore) = 0 Then
@@ -175,7 +175,7 @@ Partial Public Class CLERMPICK
             Dim dttMov As DataTable = oApp.ApriQuery("SELECT m.*, a.ar_descr AS xx_descr, a.ar_codnomc AS xx_codnomc FROM MOVPIC m" &
                                                      " LEFT JOIN ARTICO a ON a.codditt = m.codditt AND a.ar_codart = m.mp_codart" &
                                                      " WHERE m.codditt = @p0 AND m.mp_idpick = @p1 AND (@p2 = '' OR m.mp_pacco IN (@p2, '') OR m.mp_quantriscr < m.mp_quant)" & strWhere &
-                                                     " ORDER BY m.mp_ubicaz, m.mp_rigapick, m.mp_riga", strDittaCorrente, lIdPick, If(strPacco, ""))
+                                                     " ORDER BY m.mp_ubicaz, m.mp_rigapick, m.mp_riga", strDittaCorrente, lIdPick, strPaccoGlob)
             CaricaTabella(dsShared.Tables("TESTPIC"), dttTest)
             Dim dttPick As DataTable = dsShared.Tables("MOVPIC")
             CaricaTabella(dttPick, dttMov)
