@@ -106,13 +106,12 @@ Partial Public Class FRMRMPICK
 
 			' This is a fresh read from the database, separate from the rows the grid shows, so a
 			' list claimed since the grid was filled is caught here.
-			If Not oClePick.ListaApri(True, dtt) Then
+			If Not oClePick.ListaApri(Me.ckTuttiOperat.Checked, dtt) Then
 				Exit Sub
 			End If
 
-			' ListaApri is called with True so the check runs against every operator's lists. If
-			' the chosen pick list is gone, another operator has taken it, and the list is
-			' reloaded instead of opening it.
+			' ListaApri reads the same operators' lists the grid shows. If the chosen pick list is
+			' gone, another operator has taken it, and the list is reloaded instead of opening it.
 			If dtt.Select("xx_codpick = " & CLN__STD.NTSCInt(grvApri.NTSGetCurrentDataRow("xx_codpick"))).Length = 0 Then
 				oApp.MsgBoxInfo(oApp.Tr(Me, 128970602893593750, "La nota di prelievo è stata presa in carico da un altro operatore"))
 				cmdApri_Click(Me, Nothing)

@@ -66,8 +66,26 @@ Public Class PresaTests
         PrendiPicking(frm, 2)
         frm.Dispose()
         frm = Avvia(strDb)
+        PrendiPicking(frm, 1)
+        frm.Dispose()
+        frm = Avvia(strDb)
+        Dim frmAltro As FRMRMPICK = Avvia(strDb, "luigi")
         Try
             frm.cmdApri.PerformClick()
+            'luigi apre il picking 1 dagli altri operatori, lo cancella e lo riprende come nuovo: non e' piu' di mario
+            frmAltro.cmdApri.PerformClick()
+            frmAltro.ckTuttiOperat.Checked = True
+            FocalizzaRiga(frmAltro.grvApri, "xx_codpick", 1)
+            frmAltro.cmdConfermaApri.PerformClick()
+            frmAltro.cmdOpzioni.PerformClick()
+            AppDi(frmAltro).Risposte.Enqueue("S")
+            frmAltro.cmdCancella.PerformClick()
+            PrendiPicking(frmAltro, 1)
+            FocalizzaRiga(frm.grvApri, "xx_codpick", 1)
+            frm.cmdConfermaApri.PerformClick()
+            Assert.Contains("La nota di prelievo è stata presa in carico da un altro operatore", AppDi(frm).Messaggi)
+            Assert.True(frm.pnApri.Visible)
+            Assert.Equal({"2"}, Colonna(frm.grvApri, "xx_codpick"))
             FocalizzaRiga(frm.grvApri, "xx_codpick", 2)
             frm.cmdConfermaApri.PerformClick()
             Assert.True(frm.pnPick.Visible)
@@ -79,6 +97,7 @@ Public Class PresaTests
             Assert.Equal(1, frm.grvPick.FocusedRowHandle)
         Finally
             frm.Dispose()
+            frmAltro.Dispose()
         End Try
     End Sub
 
