@@ -227,7 +227,7 @@ Partial Public Class FRMRMPICK
       End If
 
       ' chiede la quantità da inserire truncando sull'originale
-      sOpzi = oApp.Tr(Me, 130427198954207782, "quant")
+      sOpzi = "quant"
       sQuant = oApp.InputBoxNew(oApp.Tr(Me, 128846890975882926, "Quantità da assegnare alla nuova riga (deve essere minore di |" & NTSCStr(dtrPickRiga.Item(sCmd & sOpzi)) & "|)"), "N", False)
       ' An empty answer cancels without any message.
       If sQuant.Trim = "" Then Exit Sub

@@ -2,20 +2,26 @@ Imports System.IO
 
 ''' <summary>
 ''' Application of the tests: the real CLE__APP on its own database file, with its dialogs answered from a queue
-''' ("S" = yes, "N" = no, any other text for InputBoxNew; an empty queue gives the dialog's default) and its
-''' messages recorded.
+''' ("S" = yes, "N" = no, any other text for InputBoxNew; an empty queue gives the dialog's default), its
+''' messages recorded and the texts of Traduzioni translated.
 ''' </summary>
 Public Class AppDiProva
     Inherits CLE__APP
 
     Public Risposte As New Queue(Of String)
     Public Messaggi As New List(Of String)
+    Public Traduzioni As New Dictionary(Of String, String)
 
     Public Sub New(ByVal strDb As String, ByVal strOperatore As String)
         MyBase.New(strDb)
         Operatore = strOperatore
         StampeDir = Path.Combine(Path.GetDirectoryName(strDb), "stampe")
     End Sub
+
+    ''' <summary>Translates the texts found in Traduzioni, as another language does.</summary>
+    Public Overrides Function Tr(ByVal oForm As Object, ByVal lId As Long, ByVal strTesto As String) As String
+        Return MyBase.Tr(oForm, lId, If(strTesto IsNot Nothing AndAlso Traduzioni.ContainsKey(strTesto), Traduzioni(strTesto), strTesto))
+    End Function
 
     Public Overrides Sub MsgBoxErr(ByVal strMsg As String)
         Messaggi.Add(strMsg)

@@ -103,6 +103,8 @@ Public Class PacchiTests
     Public Sub SpezzaDivideLaRigaNelPaccoSoloSottoLaSuaQuantita()
         Dim frm As FRMRMPICK = ApriPacchi()
         Try
+            'in un'altra lingua il nome della colonna della quantita' resta quello
+            AppDi(frm).Traduzioni("quant") = "qty"
             FocalizzaRiga(frm.grvPacco1, "xx_p1codart", "A001")
             AppDi(frm).Risposte.Enqueue("10")
             frm.cmdSpezzaPac.PerformClick()
