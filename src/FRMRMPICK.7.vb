@@ -128,7 +128,7 @@ Partial Public Class FRMRMPICK
             tb_opnomest.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128826141254292384, "Nome"), 0, True)
             xx_magaz.NTSSetParamNUM(oMenu, oApp.Tr(Me, 128831566192152663, "Mag"), "0", 4, 0, 9999)
             xx_tiporkp.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128995693218933123, "Tipo"), 0, True)
-            xx_note.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128995693219089413, "Tipo"), 0, True)
+            xx_note.NTSSetParamSTR(oMenu, oApp.Tr(Me, 128995693219089413, "Note"), 0, True)
             xx_cap1.NTSSetParamSTR(oMenu, oApp.Tr(Me, 129193343138717726, "Cap"), 0, True)
             xx_citta1.NTSSetParamSTR(oMenu, oApp.Tr(Me, 129193343151999146, "Città"), 0, True)
             xx_coddest.NTSSetParamNUM(oMenu, oApp.Tr(Me, 129193343170436882, "Dest."), "0", 9, 0, 999999999)
@@ -260,7 +260,7 @@ Partial Public Class FRMRMPICK
             ' of the picking grid.
             edUbic.NTSSetParam(oMenu, oApp.Tr(Me, 128831566233873015, "Ubicazione"), 18)
             edMatr.NTSSetParam(oMenu, oApp.Tr(Me, 128831566234185527, "Matricola"), 30)
-            edComm.NTSSetParam(oMenu, oApp.Tr(Me, 128831566234498039, "Commessa"), "0", 4, 0, 9999)
+            edComm.NTSSetParam(oMenu, oApp.Tr(Me, 128831566234498039, "Commessa"), "0", 9, 0, 999999999)
             edLotto.NTSSetParam(oMenu, oApp.Tr(Me, 128831566234810551, "Lotto"), 50)
             cbTagl.NTSSetParam(oApp.Tr(Me, 128831566235279319, "Taglia"))
             cbFase.NTSSetParam(oApp.Tr(Me, 128831566235748087, "Fase"))
