@@ -150,16 +150,17 @@ Partial Public Class FRMRMPICK
 
             lRet = oMenu.ReportPEInit(oApp.Ditta, Me, "Bsvestco", "Reports1", " ", 0, nDestin, "BSVESTCO.RPT", False, "Stampa etichette sovraccollo", False)
 
-            If lRet Is Nothing Then Exit Sub
-            ' Each column of the array returned by ReportPEInit is one report. Row 0 holds its
-            ' handle and row 2 its formula text, which is resolved with the selection before
-            ' printing.
-            For i As Integer = LBound(lRet, 2) To UBound(lRet, 2)
+            If lRet IsNot Nothing Then
+                ' Each column of the array returned by ReportPEInit is one report. Row 0 holds its
+                ' handle and row 2 its formula text, which is resolved with the selection before
+                ' printing.
+                For i As Integer = LBound(lRet, 2) To UBound(lRet, 2)
 
-                nRetFunc = oMenu.PESetSelectionFormula(NTSCInt(CType(lRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(lRet, Array).GetValue(2, i)), sSelect))
+                    nRetFunc = oMenu.PESetSelectionFormula(NTSCInt(CType(lRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(lRet, Array).GetValue(2, i)), sSelect))
 
-                nRetFunc = oMenu.ReportPEVai(NTSCInt(CType(lRet, Array).GetValue(0, i)))
-            Next
+                    nRetFunc = oMenu.ReportPEVai(NTSCInt(CType(lRet, Array).GetValue(0, i)))
+                Next
+            End If
 
             oMenu.ReportSetprinter = True
             oMenu.ReportUseLastPrinter = False
@@ -194,13 +195,14 @@ Partial Public Class FRMRMPICK
 
             lRet = oMenu.ReportPEInit(oApp.Ditta, Me, "Bspkstet", "Reports1", " ", 0, nDestin, "BSPKSTET.RPT", False, "Stampa packing list", False)
 
-            If lRet Is Nothing Then Exit Sub
-            For i As Integer = LBound(lRet, 2) To UBound(lRet, 2)
+            If lRet IsNot Nothing Then
+                For i As Integer = LBound(lRet, 2) To UBound(lRet, 2)
 
-                nRetFunc = oMenu.PESetSelectionFormula(NTSCInt(CType(lRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(lRet, Array).GetValue(2, i)), sSelect))
+                    nRetFunc = oMenu.PESetSelectionFormula(NTSCInt(CType(lRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(lRet, Array).GetValue(2, i)), sSelect))
 
-                nRetFunc = oMenu.ReportPEVai(NTSCInt(CType(lRet, Array).GetValue(0, i)))
-            Next
+                    nRetFunc = oMenu.ReportPEVai(NTSCInt(CType(lRet, Array).GetValue(0, i)))
+                Next
+            End If
 
             oMenu.ReportSetprinter = True
             oMenu.ReportUseLastPrinter = False

@@ -81,13 +81,14 @@ Partial Public Class FRMRMPICK
             'Compongo la stringa per la selection formula
             strSelFormula = "{TTSTCO.codditt} = '" & DittaCorrente & "' AND " & "{TTSTCO.instid} = " & lTabId
             objRet = oMenu.ReportPEInit(oApp.Ditta, Me, "Bsvestco", "Reports2", " ", 0, Me.nDestin, "BSVESTCO.RPT", False, "Stampa etichette prodotto", False)
-            If (objRet Is Nothing) Then Exit Sub
-            ' Each column of objRet describes one report. Index 0 is passed as the report handle,
-            ' and index 2 is the formula text resolved against strSelFormula.
-            For i = LBound(objRet, 2) To UBound(objRet, 2)
-                lReturn = oMenu.PESetSelectionFormula(NTSCInt(CType(objRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(objRet, Array).GetValue(2, i)), strSelFormula))
-                lReturn = oMenu.ReportPEVai(NTSCInt(CType(objRet, Array).GetValue(0, i)))
-            Next i
+            If (objRet IsNot Nothing) Then
+                ' Each column of objRet describes one report. Index 0 is passed as the report handle,
+                ' and index 2 is the formula text resolved against strSelFormula.
+                For i = LBound(objRet, 2) To UBound(objRet, 2)
+                    lReturn = oMenu.PESetSelectionFormula(NTSCInt(CType(objRet, Array).GetValue(0, i)), CrpeResolveFormula(Me, CStr(CType(objRet, Array).GetValue(2, i)), strSelFormula))
+                    lReturn = oMenu.ReportPEVai(NTSCInt(CType(objRet, Array).GetValue(0, i)))
+                Next i
+            End If
 
             oMenu.ReportSetprinter = True
             oMenu.ReportUseLastPrinter = False
