@@ -29,6 +29,7 @@ Namespace Global.DevExpress.Utils
         Public UseForeColor As Boolean
         Public UseFont As Boolean
         Public UseTextOptions As Boolean
+        Public UseImage As Boolean
     End Class
 
     Public Class TextOptions
@@ -59,6 +60,7 @@ Namespace Global.DevExpress.Utils
         Private m_backColor As Color = Color.Empty
         Private m_foreColor As Color = Color.Empty
         Private m_font As Font
+        Public GradientMode As Drawing2D.LinearGradientMode
         Public ReadOnly Options As New AppearanceOptions
         Public ReadOnly TextOptions As TextOptions
 

@@ -30,7 +30,7 @@ Public Class FRM__CHIL
     Public GctlTipoDoc As String = ""
 
     'appearance of the form and of its two message pop-ups, as the designer sets them
-    Public ReadOnly Appearance As New AspettoForm
+    Public ReadOnly Appearance As New DevExpress.Utils.AppearanceObject
     Public ReadOnly frmPopup As New FRM__POPUP
     Public ReadOnly frmAuto As New FRM__POPUP
 
@@ -151,24 +151,8 @@ Public Class FRM__CHIL
     End Sub
 End Class
 
-''' <summary>Appearance of a form as the designer sets it (kept, not drawn).</summary>
-Public Class AspettoForm
-    Public Font As Font
-    Public BackColor As Color
-    Public ForeColor As Color
-    Public GradientMode As Drawing2D.LinearGradientMode
-    Public ReadOnly Options As New OpzioniAspetto
-End Class
-
-Public Class OpzioniAspetto
-    Public UseFont As Boolean
-    Public UseBackColor As Boolean
-    Public UseForeColor As Boolean
-    Public UseImage As Boolean
-End Class
-
 ''' <summary>A message pop-up of the form: its appearance and place (no pop-up is shown by the picking form).</summary>
 Public Class FRM__POPUP
-    Public ReadOnly Appearance As New AspettoForm
+    Public ReadOnly Appearance As New DevExpress.Utils.AppearanceObject
     Public Location As Point
 End Class

@@ -128,7 +128,7 @@ Partial Public Class CLE__MENU
             colonne.Add(CStr(dtr!name))
         Next
 
-        Dim strWhere As New List(Of String)
+        Dim confronti As New List(Of String)
         Dim valori As New List(Of Object)
         Dim parti As New List(Of String)
         Condizioni(strSelezione, parti)
@@ -136,7 +136,7 @@ Partial Public Class CLE__MENU
             Dim mc As Match = rxConfronto.Match(strParte)
             If mc.Success AndAlso String.Equals(mc.Groups("t").Value, strTabella, StringComparison.OrdinalIgnoreCase) AndAlso
                colonne.Contains(mc.Groups("c").Value) Then
-                strWhere.Add("""" & mc.Groups("c").Value & """ " & mc.Groups("op").Value & " @p" & valori.Count.ToString)
+                confronti.Add("""" & mc.Groups("c").Value & """ " & mc.Groups("op").Value & " @p" & valori.Count.ToString)
                 valori.Add(Valore(mc.Groups("v").Value))
             Else
                 sb.AppendLine("not applied: " & strParte)
@@ -144,7 +144,7 @@ Partial Public Class CLE__MENU
         Next
 
         Dim strSQL As String = "SELECT * FROM """ & strTabella & """"
-        If strWhere.Count > 0 Then strSQL &= " WHERE " & String.Join(" AND ", strWhere)
+        If confronti.Count > 0 Then strSQL &= " WHERE " & String.Join(" AND ", confronti)
         If CStr(dttTab.Rows(0)!type) = "table" Then strSQL &= " ORDER BY rowid"
         Dim dtt As DataTable = App.ApriQuery(strSQL, valori.ToArray)
 
@@ -168,10 +168,9 @@ Partial Public Class CLE__MENU
         Dim nLivello As Integer = 0
         Dim cApice As Char = Nothing
         Dim nInizio As Integer = 0
-        Dim strF As String = strFormula
 
-        For i As Integer = 0 To strF.Length - 1
-            Dim c As Char = strF(i)
+        For i As Integer = 0 To strFormula.Length - 1
+            Dim c As Char = strFormula(i)
             If cApice <> Nothing Then
                 If c = cApice Then cApice = Nothing
             ElseIf c = "'"c OrElse c = """"c Then
@@ -180,14 +179,14 @@ Partial Public Class CLE__MENU
                 nLivello += 1
             ElseIf c = ")"c Then
                 nLivello -= 1
-            ElseIf nLivello = 0 AndAlso Char.IsWhiteSpace(c) AndAlso i + 4 < strF.Length AndAlso
-                   String.Compare(strF.Substring(i + 1, 3), "AND", True) = 0 AndAlso Char.IsWhiteSpace(strF(i + 4)) Then
-                AggiungiParte(strF.Substring(nInizio, i - nInizio), parti)
+            ElseIf nLivello = 0 AndAlso Char.IsWhiteSpace(c) AndAlso i + 4 < strFormula.Length AndAlso
+                   String.Compare(strFormula.Substring(i + 1, 3), "AND", True) = 0 AndAlso Char.IsWhiteSpace(strFormula(i + 4)) Then
+                AggiungiParte(strFormula.Substring(nInizio, i - nInizio), parti)
                 nInizio = i + 5
                 i += 4
             End If
         Next
-        AggiungiParte(strF.Substring(Math.Min(nInizio, strF.Length)), parti)
+        AggiungiParte(strFormula.Substring(Math.Min(nInizio, strFormula.Length)), parti)
     End Sub
 
     Private Shared Sub AggiungiParte(ByVal strParte As String, ByVal parti As List(Of String))
