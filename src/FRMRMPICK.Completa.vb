@@ -384,22 +384,22 @@ Partial Public Class FRMRMPICK
         Dim lNumDati As Integer, lIndex As Integer
         Dim vRep As Object, strNumCliPVR As String
         Dim strScorpoValImp As String = "BSVEBOLL.rpt"
-        Dim strNScorpo As Integer
+        Dim nScorpo As Integer
         Dim strScorpoValuta As String = ""
         Try
 
             ' If the exemption and currency data cannot be read, nothing is printed and no message
             ' is shown here.
-            If Not oClePick.GetScorpoValuta(strTipoDoc, lAnno, strSerie, lNum, strNScorpo, strScorpoValuta) Then Exit Sub
+            If Not oClePick.GetScorpoValuta(strTipoDoc, lAnno, strSerie, lNum, nScorpo, strScorpoValuta) Then Exit Sub
 
             bNumCliPVR = oMenu.GetSettingBusDitt(DittaCorrente, "OPZIONI", ".", ".", "GestPVR", "0", " ", "0")
             bUtilKeymag = Val(oMenu.GetSettingBusDitt(DittaCorrente, "Bsveboll", "Opzioni", ".", "UsaKeymag", "0", " ", "0"))
 
 
             ' The same three-way choice picks both the report folder and the file suffix below.
-            ' Nonzero strNScorpo gives Reports3 and the V files, strScorpoValuta = "S" gives
+            ' Nonzero nScorpo gives Reports3 and the V files, strScorpoValuta = "S" gives
             ' Reports2 and the C files, and anything else gives Reports1.
-            If strNScorpo <> 0 Then
+            If nScorpo <> 0 Then
                 strReports = "Reports3"
 
             Else
@@ -418,7 +418,7 @@ Partial Public Class FRMRMPICK
 
                 Case "A", "N", "E", "C", "J", "L"
 
-                    If strNScorpo <> 0 Then
+                    If nScorpo <> 0 Then
                         strScorpoValImp = "BSVEFATV.RPT"
                     Else
                         If strScorpoValuta = "S" Then
@@ -430,7 +430,7 @@ Partial Public Class FRMRMPICK
 
                 Case "B", "M", "Z", "T"
 
-                    If strNScorpo <> 0 Then
+                    If nScorpo <> 0 Then
                         strScorpoValImp = "BSVEBOLV.RPT"
                     Else
                         If strScorpoValuta = "S" Then
@@ -442,7 +442,7 @@ Partial Public Class FRMRMPICK
 
                 Case "W"
 
-                    If strNScorpo <> 0 Then
+                    If nScorpo <> 0 Then
                         strScorpoValImp = "BSVEPRBV.RPT"
                     Else
                         If strScorpoValuta = "S" Then
@@ -454,7 +454,7 @@ Partial Public Class FRMRMPICK
 
                 Case "F", "I"
 
-                    If strNScorpo <> 0 Then
+                    If nScorpo <> 0 Then
                         strScorpoValImp = "BSVERIFV.RPT"
                     Else
                         If strScorpoValuta = "S" Then
@@ -466,7 +466,7 @@ Partial Public Class FRMRMPICK
 
                 Case "S"
 
-                    If strNScorpo <> 0 Then
+                    If nScorpo <> 0 Then
                         strScorpoValImp = "BSVEFRFV.RPT"
                     Else
                         If strScorpoValuta = "S" Then
@@ -493,10 +493,10 @@ Partial Public Class FRMRMPICK
                     For lIndex = 1 To 6 - Len(strNumCliPVR)
                         strNumCliPVR = "0" & strNumCliPVR
                     Next
-                    If strNScorpo = 0 Then
-                        ' The prefix depends on both currency and strNScorpo. With EUR and
-                        ' strNScorpo = 0, "001234" becomes "03001234" before the check value is
-                        ' appended. With strNScorpo nonzero, the EUR and non-EUR prefixes are
+                    If nScorpo = 0 Then
+                        ' The prefix depends on both currency and nScorpo. With EUR and
+                        ' nScorpo = 0, "001234" becomes "03001234" before the check value is
+                        ' appended. With nScorpo nonzero, the EUR and non-EUR prefixes are
                         ' swapped.
                         strNumCliPVR = IIf(oApp.ValutaCorrente = "EUR", "03", "01").ToString & strNumCliPVR
                     Else

@@ -26,7 +26,6 @@ Partial Public Class FRMRMPICK
         ' Opened with False here and closed with True at the end, so the whole configuration runs
         ' between the two calls.
         InitControlsBeginEndInit(Me, False)
-        Dim dt As New DataTable
         Try
             'TOOLBAR MENU COMMANDS: ICONS
             Try
@@ -283,10 +282,9 @@ Partial Public Class FRMRMPICK
             ' PANNELLO OPZIONI
             cbFiltro.NTSSetParam(oApp.Tr(Me, 128995693277073003, "Filtro"))
             cbInfoPacco.NTSSetParam(oApp.Tr(Me, 129201122863302023, "Info pacco"))
-            ' The cast throws InvalidCastException if cbInfoPacco's Properties is not a
-            ' RepositoryItemButtonEdit, which ends the rest of the setup. TextEditStyles.Standard
-            ' lets the user type into the text box as well as use its buttons.
-            DirectCast(cbInfoPacco.Properties, DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit).TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard
+            ' TextEditStyles.Standard lets the user type into the text box as well as use its
+            ' buttons.
+            cbInfoPacco.Properties.TextEditStyle = DevExpress.XtraEditors.Controls.TextEditStyles.Standard
 
             '  INFO PACCO
             edNumPacco.NTSSetParam(oMenu, oApp.Tr(Me, 129201122863614527, "Numero pacco"), "0", 4, 0, 9999)

@@ -28,7 +28,7 @@ Partial Public Class FRMRMPICK
         Dim doArticolo As New DataTable
         Dim doTaglia As New DataTable
         Dim sListaVal As String = ""
-        Dim sTavolo As String = ""
+        Dim sUnMis As String = ""
         Dim bTaglia As Boolean = False
 
         Try
@@ -65,14 +65,14 @@ Partial Public Class FRMRMPICK
 
                 ' The prompt lists the main unit, then the second unit and ar_confez2 only when
                 ' they are not empty, for example "PZ, KG". The main unit is the default.
-                sTavolo = oApp.InputBoxNew(oApp.Tr(Me, 128807146376874139, "Specificare l'unità di misura (possibili scelte: |" & NTSCStr(.Item("ar_unmis")) & NTSCStr(IIf(NTSCStr(.Item("ar_unmis2")) <> "", ", " & NTSCStr(.Item("ar_unmis2")), "")) & NTSCStr(IIf(NTSCStr(.Item("ar_confez2")) <> "", ", " & NTSCStr(.Item("ar_confez2")), "")) & "|)"), NTSCStr(.Item("ar_unmis")))
-                If sTavolo = "" Then
+                sUnMis = oApp.InputBoxNew(oApp.Tr(Me, 128807146376874139, "Specificare l'unità di misura (possibili scelte: |" & NTSCStr(.Item("ar_unmis")) & NTSCStr(IIf(NTSCStr(.Item("ar_unmis2")) <> "", ", " & NTSCStr(.Item("ar_unmis2")), "")) & NTSCStr(IIf(NTSCStr(.Item("ar_confez2")) <> "", ", " & NTSCStr(.Item("ar_confez2")), "")) & "|)"), NTSCStr(.Item("ar_unmis")))
+                If sUnMis = "" Then
                     oApp.MsgBoxErr(oApp.Tr(Me, 128826452893377348, "Operazione annullata"))
                     Exit Sub
                 End If
                 ' The entered unit must match one of the three fields exactly. An empty input is
                 ' already rejected, so empty fields never match.
-                If sTavolo <> NTSCStr(.Item("ar_unmis")) And sTavolo <> NTSCStr(.Item("ar_unmis2")) And sTavolo <> NTSCStr(.Item("ar_confez2")) Then
+                If sUnMis <> NTSCStr(.Item("ar_unmis")) And sUnMis <> NTSCStr(.Item("ar_unmis2")) And sUnMis <> NTSCStr(.Item("ar_confez2")) Then
                     oApp.MsgBoxErr(oApp.Tr(Me, 128807152039217889, "L'unità di misura specificata non è associata all'articolo"))
                     Exit Sub
                 End If
@@ -112,7 +112,7 @@ Partial Public Class FRMRMPICK
             End With
 
             ' When MemorizzaBC fails, the command ends without the success message.
-            If Not oClePick.MemorizzaBC(sBarcode, sArticolo, sTavolo, NTSCInt(sFase), sTaglia) Then Exit Sub
+            If Not oClePick.MemorizzaBC(sBarcode, sArticolo, sUnMis, NTSCInt(sFase), sTaglia) Then Exit Sub
 
             oApp.MsgBoxInfo(oApp.Tr(Me, 128807181592186639, "Barcode salvato correttamente"))
 
@@ -125,7 +125,6 @@ Partial Public Class FRMRMPICK
 
     Public Overridable Sub cmdSovraccolli_Click(ByVal sender As Object, ByVal E As EventArgs) Handles cmdSovraccolli.Click
         Dim sSelect As String = ""
-        Dim constr As String = ""
         Dim lRet As Object
         Dim nRetFunc As Integer = 0
         Dim nCodcol As Integer
@@ -176,7 +175,6 @@ Partial Public Class FRMRMPICK
 
     Public Overridable Sub cmdPack_Click(ByVal sender As Object, ByVal E As EventArgs) Handles cmdPack.Click
         Dim sSelect As String = ""
-        Dim constr As String = ""
         Dim lRet As Object
         Dim nRetFunc As Integer = 0
         Dim nCodcol As Integer

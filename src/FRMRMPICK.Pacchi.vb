@@ -12,7 +12,7 @@ Partial Public Class FRMRMPICK
     Dim dtrPickRiga As DataRow
     Dim dtt1 As New DataTable
     Dim dtt2 As New DataTable
-    Dim nInd, nBtt2 As Integer
+    Dim nInd, nInd2 As Integer
 
     Try
       If grvPacco1.RowCount = 0 Then Exit Sub
@@ -20,7 +20,7 @@ Partial Public Class FRMRMPICK
       ' Both focus positions are saved before the move because the reload rebinds both grids. They
       ' are restored afterwards and clamped to the new row count.
       nInd = grvPacco1.FocusedRowHandle
-      nBtt2 = grvPacco2.FocusedRowHandle
+      nInd2 = grvPacco2.FocusedRowHandle
 
       ' The row goes to the package chosen in the right-hand combo. If Sposta returns False,
       ' nothing is reloaded and both grids keep their previous rows.
@@ -41,8 +41,8 @@ Partial Public Class FRMRMPICK
         End If
       End If
       If grvPacco2.RowCount <> 0 Then
-        If nBtt2 < grvPacco2.RowCount Then
-          grvPacco2.FocusedRowHandle = nBtt2
+        If nInd2 < grvPacco2.RowCount Then
+          grvPacco2.FocusedRowHandle = nInd2
         Else
           grvPacco2.FocusedRowHandle = grvPacco2.RowCount - 1
         End If
@@ -66,7 +66,7 @@ Partial Public Class FRMRMPICK
     Dim dtrPickRiga As DataRow
     Dim dtt1 As New DataTable
     Dim dtt2 As New DataTable
-    Dim nInd, nBtt2 As Integer
+    Dim nInd, nInd2 As Integer
 
     Try
       If grvPacco2.RowCount = 0 Then Exit Sub
@@ -74,7 +74,7 @@ Partial Public Class FRMRMPICK
       ' Same steps as the downward move, except the row comes from the right-hand grid and goes to
       ' the package in the left-hand combo.
       nInd = grvPacco1.FocusedRowHandle
-      nBtt2 = grvPacco2.FocusedRowHandle
+      nInd2 = grvPacco2.FocusedRowHandle
 
       If Not oClePick.Sposta(NTSCInt(dtrPickRiga.Item("mp_idpick")),
                              NTSCInt(dtrPickRiga.Item("mp_rigapick")), NTSCInt(dtrPickRiga.Item("mp_riga")), cbPacco1.SelectedValue) Then Exit Sub
@@ -83,8 +83,8 @@ Partial Public Class FRMRMPICK
       CaricaPacco(1, cbPacco1.SelectedValue, dtt1)
       CaricaPacco(2, cbPacco2.SelectedValue, dtt2)
       If grvPacco2.RowCount <> 0 Then
-        If nBtt2 < grvPacco2.RowCount Then
-          grvPacco2.FocusedRowHandle = nBtt2
+        If nInd2 < grvPacco2.RowCount Then
+          grvPacco2.FocusedRowHandle = nInd2
         Else
           grvPacco2.FocusedRowHandle = grvPacco2.RowCount - 1
         End If
@@ -204,8 +204,7 @@ Partial Public Class FRMRMPICK
   Public Overridable Sub cmdSpezzaPac_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSpezzaPac.Click
     Dim dtrPickRiga As DataRow
     Dim dtt As New DataTable
-    Dim sOpzi As String = ""
-    Dim sCmd, sQuant As String
+    Dim sPrefisso, sQuant As String
 
     Try
       ' The source is the grid that had focus last. The left-hand grid is also used whenever the
@@ -217,18 +216,17 @@ Partial Public Class FRMRMPICK
         dtrPickRiga = grvPacco1.NTSGetCurrentDataRow
         ' The prefix selects that grid's columns. The quantity column read below is the prefix
         ' plus "quant", for example "xx_p1quant".
-        sCmd = "xx_p1"
+        sPrefisso = "xx_p1"
       Else
         If grvPacco2.RowCount = 0 Then
           Exit Sub
         End If
         dtrPickRiga = grvPacco2.NTSGetCurrentDataRow
-        sCmd = "xx_p2"
+        sPrefisso = "xx_p2"
       End If
 
       ' chiede la quantità da inserire truncando sull'originale
-      sOpzi = "quant"
-      sQuant = oApp.InputBoxNew(oApp.Tr(Me, 128846890975882926, "Quantità da assegnare alla nuova riga (deve essere minore di |" & NTSCStr(dtrPickRiga.Item(sCmd & sOpzi)) & "|)"), "N", False)
+      sQuant = oApp.InputBoxNew(oApp.Tr(Me, 128846890975882926, "Quantità da assegnare alla nuova riga (deve essere minore di |" & NTSCStr(dtrPickRiga.Item(sPrefisso & "quant")) & "|)"), "N", False)
       ' An empty answer cancels without any message.
       If sQuant.Trim = "" Then Exit Sub
       ' A typed dot is turned into a comma, so "2.5" is read as "2,5" before the numeric check.
@@ -240,7 +238,7 @@ Partial Public Class FRMRMPICK
       End If
       ' The new quantity must be strictly below the current one. With 10 picked, 10 is refused and
       ' 9.5 is accepted.
-      If NTSCDec(sQuant) >= NTSCDec(dtrPickRiga.Item(sCmd & "quant")) Then
+      If NTSCDec(sQuant) >= NTSCDec(dtrPickRiga.Item(sPrefisso & "quant")) Then
         oApp.MsgBoxErr(oApp.Tr(Me, 128846891002601847, "La quantità specificata è superiore o uguale a quella attualmente riscontrata"))
         Exit Sub
       End If

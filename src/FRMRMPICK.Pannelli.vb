@@ -202,7 +202,7 @@ Partial Public Class FRMRMPICK
         ' *********************************************************
         ' Ritorna Vero se richiesto il ritorno altrimenti falso
         ' *********************************************************
-        Dim dtrMaga As New DataTable
+        Dim dttArtico As New DataTable
 
         ' Prepares either the quantity editor or the lot editor for the current pick row. It
         ' returns True on the normal paths. After an exception it ends without a Return, so the
@@ -227,7 +227,7 @@ Partial Public Class FRMRMPICK
                     ' This check runs only when the quantity shown is zero and the setting does
                     ' not allow editing quantities for articles with locations.
                     If Not (oClePick.bConsentiModificaQtaArtUbic) Then
-                        oMenu.ValCodiceDb(NTSCStr(grvPick.NTSGetCurrentDataRow.Item("mp_codart")), DittaCorrente, "ARTICO", "S", "", dtrMaga, "", "", "")
+                        oMenu.ValCodiceDb(NTSCStr(grvPick.NTSGetCurrentDataRow.Item("mp_codart")), DittaCorrente, "ARTICO", "S", "", dttArtico, "", "", "")
 
                         ' The warehouse table is loaded once and kept on oClePick, so later calls
                         ' reuse it instead of querying it again.
@@ -238,7 +238,7 @@ Partial Public Class FRMRMPICK
 
                         ' Editing a zero quantity is blocked only when both the article and the
                         ' warehouse manage locations. Either flag alone leaves the field editable.
-                        If NTSCStr(dtrMaga.Rows(0).Item("ar_gesubic")) = "S" AndAlso NTSCStr(oClePick.dttMaga.Rows(0).Item("tb_gestubi")) = "S" Then
+                        If NTSCStr(dttArtico.Rows(0).Item("ar_gesubic")) = "S" AndAlso NTSCStr(oClePick.dttMaga.Rows(0).Item("tb_gestubi")) = "S" Then
                             lbLottoQta.Text = oApp.Tr(Me, 129869040800318277, "Art. con ubicaz.: modifica dopo riscontro.")
                             edQta.Enabled = False
                         End If

@@ -345,8 +345,7 @@ Partial Public Class FRMRMPICK
         Dim strErr As String
         Dim dttFasi As New DataTable
         Dim dttTagl As New DataTable
-        Dim dttMast As New DataTable, dttDett As New DataTable
-        Dim j As Integer
+        Dim nFase As Integer
         Try
             lbArtico.BackColor = Color.Transparent
             lbPacco.BackColor = Color.Transparent
@@ -360,7 +359,7 @@ Partial Public Class FRMRMPICK
             If Me.edArtico.Text.Trim = "" Then Exit Sub
 
 
-            If Not oClePick.VerificaArticolo(Me.edArtico.Text, lMaga, bUdC, dttDati.Rows(0), dttFasi, j, dttTagl) Then
+            If Not oClePick.VerificaArticolo(Me.edArtico.Text, lMaga, bUdC, dttDati.Rows(0), dttFasi, nFase, dttTagl) Then
                 lbArtico.BackColor = Color.Red
                 lbPacco.BackColor = Color.Red
                 Me.edArtico.Text = ""
@@ -375,8 +374,8 @@ Partial Public Class FRMRMPICK
             cbFase.DataSource = dttFasi
             cbFase.ValueMember = "cod"
             cbFase.DisplayMember = "val"
-            ' The phase returned in j by VerificaArticolo is preselected.
-            cbFase.SelectedValue = NTSCStr(j)
+            ' The phase returned in nFase by VerificaArticolo is preselected.
+            cbFase.SelectedValue = NTSCStr(nFase)
 
             cbTagl.DataSource = dttTagl
             cbTagl.ValueMember = "cod"
