@@ -163,7 +163,7 @@ Partial Public Class CLERMPICK
 
     ''' <summary>Currency (tm_valuta, 0 = the company's) and prices-with-VAT flag (tm_scorpo, S/N) of a document; False when it does not exist.</summary>
     Public Overridable Function GetScorpoValuta(ByVal strTipoDoc As String, ByVal lAnno As Integer, ByVal strSerie As String, ByVal lNum As Integer,
-                                                ByRef nScorpo As Integer, ByRef strScorpoValuta As String) As Boolean
+                                                ByRef nValuta As Integer, ByRef strScorpo As String) As Boolean
         Try
             Dim dtt As DataTable = oApp.ApriQuery("SELECT tm_scorpo, tm_valuta FROM TESTMAG WHERE codditt = @p0 AND tm_tipork = @p1 AND tm_anno = @p2" &
                                                   " AND tm_serie = @p3 AND tm_numdoc = @p4", strDittaCorrente, strTipoDoc, lAnno, strSerie, lNum)
@@ -171,8 +171,8 @@ Partial Public Class CLERMPICK
                 ThrowRemoteEvent(New NTSEventArgs("E", "Documento " & strTipoDoc & " " & lAnno & "/" & strSerie & "/" & lNum & " inesistente"))
                 Return False
             End If
-            nScorpo = CInt(dtt.Rows(0)!tm_valuta)
-            strScorpoValuta = dtt.Rows(0)!tm_scorpo.ToString
+            nValuta = CInt(dtt.Rows(0)!tm_valuta)
+            strScorpo = dtt.Rows(0)!tm_scorpo.ToString
             Return True
         Catch ex As Exception
             Return Errore(ex)

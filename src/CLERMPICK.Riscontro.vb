@@ -406,7 +406,7 @@ Partial Public Class CLERMPICK
     End Function
 
     ''' <summary>
-    ''' The location to pick the scanned article from: where its row was started, else the core's proposal, else the
+    ''' The location to pick the scanned article from: where its row was started, else UbicazioneProposta, else the
     ''' location on the note.
     ''' </summary>
     Public Overridable Sub UbicazioneConsigliata(ByVal lMagaz As Integer, ByVal dtrDati As DataRow, ByRef strUbicConsigliata As String)

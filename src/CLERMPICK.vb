@@ -1,5 +1,3 @@
-Imports System.Data
-
 ''' <summary>
 ''' Entity of the picking screen: it keeps the current picking (id, company, warehouse and the DataSet it hands
 ''' the form) between calls, and reads and writes the database through the connection of CLE__APP.

@@ -384,27 +384,27 @@ Partial Public Class FRMRMPICK
         Dim lNumDati As Integer, lIndex As Integer
         Dim vRep As Object, strNumCliPVR As String
         Dim strScorpoValImp As String = "BSVEBOLL.rpt"
-        Dim nScorpo As Integer
-        Dim strScorpoValuta As String = ""
+        Dim nValuta As Integer
+        Dim strScorpo As String = ""
         Try
 
             ' If the exemption and currency data cannot be read, nothing is printed and no message
             ' is shown here.
-            If Not oClePick.GetScorpoValuta(strTipoDoc, lAnno, strSerie, lNum, nScorpo, strScorpoValuta) Then Exit Sub
+            If Not oClePick.GetScorpoValuta(strTipoDoc, lAnno, strSerie, lNum, nValuta, strScorpo) Then Exit Sub
 
             bNumCliPVR = oMenu.GetSettingBusDitt(DittaCorrente, "OPZIONI", ".", ".", "GestPVR", "0", " ", "0")
             bUtilKeymag = Val(oMenu.GetSettingBusDitt(DittaCorrente, "Bsveboll", "Opzioni", ".", "UsaKeymag", "0", " ", "0"))
 
 
             ' The same three-way choice picks both the report folder and the file suffix below.
-            ' Nonzero nScorpo gives Reports3 and the V files, strScorpoValuta = "S" gives
+            ' Nonzero nValuta gives Reports3 and the V files, strScorpo = "S" gives
             ' Reports2 and the C files, and anything else gives Reports1.
-            If nScorpo <> 0 Then
+            If nValuta <> 0 Then
                 strReports = "Reports3"
 
             Else
 
-                If strScorpoValuta = "S" Then
+                If strScorpo = "S" Then
                     strReports = "Reports2"
 
                 Else
@@ -418,10 +418,10 @@ Partial Public Class FRMRMPICK
 
                 Case "A", "N", "E", "C", "J", "L"
 
-                    If nScorpo <> 0 Then
+                    If nValuta <> 0 Then
                         strScorpoValImp = "BSVEFATV.RPT"
                     Else
-                        If strScorpoValuta = "S" Then
+                        If strScorpo = "S" Then
                             strScorpoValImp = "BSVEFATC.RPT"
                         Else
                             strScorpoValImp = "BSVEFATI.RPT"
@@ -430,10 +430,10 @@ Partial Public Class FRMRMPICK
 
                 Case "B", "M", "Z", "T"
 
-                    If nScorpo <> 0 Then
+                    If nValuta <> 0 Then
                         strScorpoValImp = "BSVEBOLV.RPT"
                     Else
-                        If strScorpoValuta = "S" Then
+                        If strScorpo = "S" Then
                             strScorpoValImp = "BSVEBOLC.RPT"
                         Else
                             strScorpoValImp = "BSVEBOLL.RPT"
@@ -442,10 +442,10 @@ Partial Public Class FRMRMPICK
 
                 Case "W"
 
-                    If nScorpo <> 0 Then
+                    If nValuta <> 0 Then
                         strScorpoValImp = "BSVEPRBV.RPT"
                     Else
-                        If strScorpoValuta = "S" Then
+                        If strScorpo = "S" Then
                             strScorpoValImp = "BSVEPRBC.RPT"
                         Else
                             strScorpoValImp = "BSVEPRBN.RPT"
@@ -454,10 +454,10 @@ Partial Public Class FRMRMPICK
 
                 Case "F", "I"
 
-                    If nScorpo <> 0 Then
+                    If nValuta <> 0 Then
                         strScorpoValImp = "BSVERIFV.RPT"
                     Else
-                        If strScorpoValuta = "S" Then
+                        If strScorpo = "S" Then
                             strScorpoValImp = "BSVERIFC.RPT"
                         Else
                             strScorpoValImp = "BSVERIFI.RPT"
@@ -466,10 +466,10 @@ Partial Public Class FRMRMPICK
 
                 Case "S"
 
-                    If nScorpo <> 0 Then
+                    If nValuta <> 0 Then
                         strScorpoValImp = "BSVEFRFV.RPT"
                     Else
-                        If strScorpoValuta = "S" Then
+                        If strScorpo = "S" Then
                             strScorpoValImp = "BSVEFRFC.RPT"
                         Else
                             strScorpoValImp = "BSVEFRFI.RPT"
@@ -493,10 +493,10 @@ Partial Public Class FRMRMPICK
                     For lIndex = 1 To 6 - Len(strNumCliPVR)
                         strNumCliPVR = "0" & strNumCliPVR
                     Next
-                    If nScorpo = 0 Then
-                        ' The prefix depends on both currency and nScorpo. With EUR and
-                        ' nScorpo = 0, "001234" becomes "03001234" before the check value is
-                        ' appended. With nScorpo nonzero, the EUR and non-EUR prefixes are
+                    If nValuta = 0 Then
+                        ' The prefix depends on both the current currency and nValuta. With EUR and
+                        ' nValuta = 0, "001234" becomes "03001234" before the check value is
+                        ' appended. With nValuta nonzero, the EUR and non-EUR prefixes are
                         ' swapped.
                         strNumCliPVR = IIf(oApp.ValutaCorrente = "EUR", "03", "01").ToString & strNumCliPVR
                     Else
