@@ -8,7 +8,7 @@ Partial Public Class FRMRMPICK
 
     Inherits FRM__CHIL
 
-    Private Sub InitializeComponentPart2()
+    Private Sub InitializeComponentApriPick()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         '
         'dd_coddest

@@ -1,7 +1,7 @@
 Partial Class FRMRMPICK
     Inherits SytaVan.FRM__CHIL
 
-    Private Sub InitializeComponentPart8()
+    Private Sub InitializeComponentDifferenzeCreaDoc()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         xx_colore.OptionsFilter.AllowFilter = False
         xx_colore.Width = 60

@@ -28,7 +28,7 @@ Partial Public Class FRMRMPICK
     
 #Region "Componenti generati da Windows Forms"
 
-    Private Sub InitializeComponentPart9()
+    Private Sub InitializeComponentFineRiscontro()
 
         '
         'edRiscontrata

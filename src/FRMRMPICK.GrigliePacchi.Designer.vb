@@ -1,7 +1,7 @@
 Partial Class FRMRMPICK
     Inherits FRM__CHIL
 
-    Private Sub InitializeComponentPart4()
+    Private Sub InitializeComponentGrigliePacchi()
         '
         'cmdCreaPacco
         '

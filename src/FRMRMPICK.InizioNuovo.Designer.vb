@@ -857,14 +857,14 @@ Partial Class FRMRMPICK
         '
         Me.dd_coddest.AppearanceCell.Options.UseBackColor = True
         Me.dd_coddest.AppearanceCell.Options.UseTextOptions = True
-        Me.InitializeComponentPart2()
-        Me.InitializeComponentPart3()
-        Me.InitializeComponentPart4()
-        Me.InitializeComponentPart5()
-        Me.InitializeComponentPart6()
-        Me.InitializeComponentPart7()
-        Me.InitializeComponentPart8()
-        Me.InitializeComponentPart9()
+        Me.InitializeComponentApriPick()
+        Me.InitializeComponentMenuPacco()
+        Me.InitializeComponentGrigliePacchi()
+        Me.InitializeComponentPulsantiPacchiOpzioni()
+        Me.InitializeComponentPannelliRiscontro()
+        Me.InitializeComponentPannelloEstremi()
+        Me.InitializeComponentDifferenzeCreaDoc()
+        Me.InitializeComponentFineRiscontro()
     End Sub
 
 End Class

@@ -1,7 +1,7 @@
 Partial Class FRMRMPICK
     Inherits SytaVan.FRM__CHIL
 
-    Private Sub InitializeComponentPart3()
+    Private Sub InitializeComponentMenuPacco()
 
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         '

@@ -19,7 +19,7 @@ Imports SytaVan.CLS_UTENTE
 Partial Public Class FRMRMPICK
     Inherits FRM__CHIL
 
-    Private Sub InitializeComponentPart6()
+    Private Sub InitializeComponentPannelliRiscontro()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         '
         'pnInformazioni

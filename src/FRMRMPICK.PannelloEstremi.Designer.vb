@@ -2,7 +2,7 @@ Partial Class FRMRMPICK
     Inherits SytaVan.FRM__CHIL
 
 
-    Private Sub InitializeComponentPart7()
+    Private Sub InitializeComponentPannelloEstremi()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         Me.cmdCancQta.ImageText = ""
         Me.cmdCancQta.Location = New System.Drawing.Point(209, 13)

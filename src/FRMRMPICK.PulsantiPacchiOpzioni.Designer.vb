@@ -1,7 +1,7 @@
 Partial Class FRMRMPICK
     Inherits SytaVan.FRM__CHIL
 
-    Private Sub InitializeComponentPart5()
+    Private Sub InitializeComponentPulsantiPacchiOpzioni()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMRMPICK))
         Me.xx_p1ubicaz.OptionsFilter.AllowFilter = False
         Me.xx_p1ubicaz.Visible = True
